@@ -1,0 +1,4 @@
+Partial Class frmOSMain
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+End Class
