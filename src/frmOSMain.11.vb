@@ -1,7 +1,7 @@
 Imports ComPublic
-Imports pelnodexModCommon
-Imports pelnodexModComSpread
-Imports pelnodexCalculateStructure
+Imports cspModCommon
+Imports cspModComSpread
+Imports cspCalculateStructure
 
 Partial Public Class frmOSMain
     Inherits DevComponents.DotNetBar.OfficeForm

@@ -1,10 +1,10 @@
 Imports FarPoint.Win.Spread.CellType
 Imports System.Drawing.Printing
-Imports pelnodexModCommon.PrintCtl
-Imports pelnodexModCommon
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.modComSpread
-Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports cspModCommon.PrintCtl
+Imports cspModCommon
+Imports cspModCommon.modCommon
+Imports cspModComSpread.modComSpread
+Imports cspCalculateStructure.clsCalculateStructure
 
 Partial Public Class frmOSMain
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -33,7 +33,6 @@ Partial Public Class frmOSMain
     Friend frmHistory As New ComPublic.frmHistorys
     Friend frmJd_ib As New ComPublic.frmJdIb
     Friend frmNursecode As New ComPublic.frmNurseCode(0, True)
-    Friend frmPrescription As New ComPublic.frmPrescriptions
 
     Private JRTABLE As String = ""
     Private JCTABLE As String = ""
@@ -187,7 +186,7 @@ Partial Public Class frmOSMain
 
         If rows(1) > -1 Then
             For i = rows(0) To rows(1)
-                Dim cs As ChartStruct = CType(pelnodexModComSpread.modComSpread.CellX(sv, i, "tags").Tag, ChartStruct)
+                Dim cs As ChartStruct = CType(cspModComSpread.modComSpread.CellX(sv, i, "tags").Tag, ChartStruct)
                 ' The row index is stored on the struct so SetFixedFormData can find the same cell
                 ' again.
                 cs.row = i

@@ -1,11 +1,11 @@
 Imports ComPublic.Com1
-Imports pelnodexModels
-Imports pelnodexModels.Wait
+Imports cspModels
+Imports cspModels.Wait
 Imports ComPublic
-Imports pelnodexModCommon
-Imports pelnodexCalculateStructure.clsCalculateStructure
-Imports pelnodexModCommon.modCommon_File
-Imports pelnodexModels.PHR
+Imports cspModCommon
+Imports cspCalculateStructure.clsCalculateStructure
+Imports cspModCommon.modCommon_File
+Imports cspModels.PHR
 
 Partial Public Class frmOSMain
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -211,7 +211,7 @@ Partial Public Class frmOSMain
 
     Public Sub WjSet(ByVal chart As String, ByVal yuhyung As String, ByVal jinchal As String, ByVal ymd As String, ByVal DbName As String, ByVal saup As String)
 
-        Dim yymm As String = Left(Replace(DateInput.Value, "-", ""), 6)
+        Dim yymm As String = Strings.Left(Replace(DateInput.Value, "-", ""), 6)
 
         WJ = Nothing
 
@@ -223,7 +223,7 @@ Partial Public Class frmOSMain
         Dim SQL_Syntax As String
         Dim WHERE_Syntax As String
         Dim DtYuhyung As DataTable = Nothing
-        Dim yymm As String = Left(Replace(DateInput.Value, "-", ""), 6)
+        Dim yymm As String = Strings.Left(Replace(DateInput.Value, "-", ""), 6)
 
         ' Clears fields left from the previous patient so that nothing carries over into a visit
         ' that is only partly found.
@@ -299,14 +299,14 @@ Partial Public Class frmOSMain
 
                 ' jd_nai is a zero-padded age: "007" gives "7", "045" gives "45", and "102" gives
                 ' "102".
-                If Left(Trim(DtYuhyung.Rows(0)("jd_nai") & ""), 1) = "0" Then
-                    If Left(Trim(DtYuhyung.Rows(0)("jd_nai") & ""), 2) = "00" Then
+                If Strings.Left(Trim(DtYuhyung.Rows(0)("jd_nai") & ""), 1) = "0" Then
+                    If Strings.Left(Trim(DtYuhyung.Rows(0)("jd_nai") & ""), 2) = "00" Then
                         ChartRecord.Age = Mid(Trim(DtYuhyung.Rows(0)("jd_nai") & ""), 3, 1)
                     Else
                         ChartRecord.Age = Mid(Trim(DtYuhyung.Rows(0)("jd_nai") & ""), 2, 2)
                     End If
                 Else
-                    ChartRecord.Age = Left(Trim(DtYuhyung.Rows(0)("jd_nai") & ""), 3)
+                    ChartRecord.Age = Strings.Left(Trim(DtYuhyung.Rows(0)("jd_nai") & ""), 3)
                 End If
                 ChartRecord.Ymd = Trim(DtYuhyung.Rows(0)("jd_ymd") & "")
             Else
@@ -373,7 +373,7 @@ Partial Public Class frmOSMain
         If txt_Chart.Text <> "" And txt_Suname.Text <> "" And com_Jinchal.SelectedItem <> "" Then
             ' Takes the first two characters as the room code. This relies on list entries being
             ' built as "code name" with two-character codes.
-            Dim jinchal As String = Left(com_Jinchal.Text, 2)
+            Dim jinchal As String = Strings.Left(com_Jinchal.Text, 2)
             Dim chart As String = txt_Chart.Text
 
             ' Only rows still waiting (jd_check = '0') for this chart on the shown day can be

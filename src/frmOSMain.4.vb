@@ -102,7 +102,7 @@ Partial Public Class frmOSMain
                     .Cells(RowIdx, ColIdx).Value = titleDay.Day
                     .Cells(RowIdx, ColIdx).Tag = titleDay
 
-                    dayOfMonth = Day(titleDay)
+                    dayOfMonth = DateAndTime.Day(titleDay)
                     ' Holiday, weekend and selection marks apply only to dates in the shown month.
                     ' Otherwise a holiday day number would also colour the same number in the grey
                     ' neighbouring-month cells.

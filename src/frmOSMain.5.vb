@@ -1,9 +1,9 @@
 Imports ComPublic
-Imports pelnodexControls
-Imports pelnodexModCommon
-Imports pelnodexCalculateStructure
-Imports pelnodexVarSetup
-Imports pelnodexModels
+Imports cspControls
+Imports cspModCommon
+Imports cspCalculateStructure
+Imports cspVarSetup
+Imports cspModels
 Imports FarPoint.Win
 Imports FarPoint.Win.Spread
 Imports MySql.Data.MySqlClient

@@ -299,7 +299,7 @@ Partial Public Class frmOSMain
             ' Only the second header row (layout index above 0) acts as a filter row. Column 1
             ' cycles a flag, and later columns open a value picker.
             If e.ColumnHeader = True AndAlso e.ActualRowLayoutIndex > 0 Then
-                Dim spr = get_spr(2)
+                Dim spr = Me.spr(2)
 
                 If e.Column > 1 Then
 
@@ -374,7 +374,7 @@ Sele:
 
 
             If e.ColumnHeader = True AndAlso e.ActualRowLayoutIndex > 0 Then
-                Dim spr = get_spr(1)
+                Dim spr = Me.spr(1)
 
                 If e.Column > 1 Then
 

@@ -4,9 +4,9 @@ Option Explicit On
 
 Imports System.Data
 Imports ComPublic.Dll
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 Imports System.Math
-Imports pelnodexModels
+Imports cspModels
 
 Partial Public Class frmOSMain
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -222,8 +222,8 @@ AfterIn2:
                 ' The tip stays off unless the checks below pass.
                 e.ShowTip = False
                 With .ActiveSheet
-                    If TypeOf .Cells(e.Row, .Columns("차트번호").Index).Tag Is pelnodexCalculateStructure.clsCalculateStructure.jrRecord Then
-                        Dim tag As pelnodexCalculateStructure.clsCalculateStructure.jrRecord = CType(.Cells(e.Row, .Columns("차트번호").Index).Tag, pelnodexCalculateStructure.clsCalculateStructure.jrRecord)
+                    If TypeOf .Cells(e.Row, .Columns("차트번호").Index).Tag Is cspCalculateStructure.clsCalculateStructure.jrRecord Then
+                        Dim tag As cspCalculateStructure.clsCalculateStructure.jrRecord = CType(.Cells(e.Row, .Columns("차트번호").Index).Tag, cspCalculateStructure.clsCalculateStructure.jrRecord)
                         If tag.jdRequest <> "" OrElse tag.jdConsult <> "" Then
                             Dim sb As New System.Text.StringBuilder
                             sb.AppendLine()
@@ -252,8 +252,8 @@ AfterIn2:
             Else
                 e.ShowTip = False
                 With .ActiveSheet
-                    If TypeOf .Cells(e.Row, .Columns("차트번호").Index).Tag Is pelnodexCalculateStructure.clsCalculateStructure.jrRecord Then
-                        Dim tag As pelnodexCalculateStructure.clsCalculateStructure.jrRecord = CType(.Cells(e.Row, .Columns("차트번호").Index).Tag, pelnodexCalculateStructure.clsCalculateStructure.jrRecord)
+                    If TypeOf .Cells(e.Row, .Columns("차트번호").Index).Tag Is cspCalculateStructure.clsCalculateStructure.jrRecord Then
+                        Dim tag As cspCalculateStructure.clsCalculateStructure.jrRecord = CType(.Cells(e.Row, .Columns("차트번호").Index).Tag, cspCalculateStructure.clsCalculateStructure.jrRecord)
                         If tag.jdRequest <> "" OrElse tag.jdConsult <> "" Then
                             Dim sb As New System.Text.StringBuilder
                             sb.AppendLine()
@@ -281,20 +281,20 @@ AfterIn2:
     ''' row. A row past the end, or a Tag of any other type, yields a new empty record, never
     ''' Nothing.
     ''' </summary>
-    Private Function Set_JR(ByVal SheetName As FarPoint.Win.Spread.FpSpread, Optional ByVal Row As Integer = -1) As pelnodexCalculateStructure.clsCalculateStructure.jrRecord
+    Private Function Set_JR(ByVal SheetName As FarPoint.Win.Spread.FpSpread, Optional ByVal Row As Integer = -1) As cspCalculateStructure.clsCalculateStructure.jrRecord
         With SheetName.ActiveSheet
             If Row = -1 Then
                 Row = .ActiveRowIndex
             End If
             If .RowCount > Row Then
-                If TypeOf .Cells(Row, .Columns("차트번호").Index).Tag Is pelnodexCalculateStructure.clsCalculateStructure.jrRecord Then
-                    Dim tag As pelnodexCalculateStructure.clsCalculateStructure.jrRecord = CType(.Cells(Row, .Columns("차트번호").Index).Tag, pelnodexCalculateStructure.clsCalculateStructure.jrRecord)
+                If TypeOf .Cells(Row, .Columns("차트번호").Index).Tag Is cspCalculateStructure.clsCalculateStructure.jrRecord Then
+                    Dim tag As cspCalculateStructure.clsCalculateStructure.jrRecord = CType(.Cells(Row, .Columns("차트번호").Index).Tag, cspCalculateStructure.clsCalculateStructure.jrRecord)
                     Set_JR = tag
                 Else
-                    Set_JR = New pelnodexCalculateStructure.clsCalculateStructure.jrRecord
+                    Set_JR = New cspCalculateStructure.clsCalculateStructure.jrRecord
                 End If
             Else
-                Set_JR = New pelnodexCalculateStructure.clsCalculateStructure.jrRecord
+                Set_JR = New cspCalculateStructure.clsCalculateStructure.jrRecord
             End If
         End With
     End Function

@@ -1,8 +1,8 @@
-Imports pelnodexCalculateStructure
-Imports pelnodexModCommon.modCommon
+Imports cspCalculateStructure
+Imports cspModCommon.modCommon
 Imports ComPublic
-Imports pelnodexVarSetup
-Imports pelnodexModels.WhereType
+Imports cspVarSetup
+Imports cspModels.WhereType
 
 Partial Public Class frmOSMain
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -126,6 +126,30 @@ Partial Public Class frmOSMain
 
     Private Sub btnTop_방사결과_Click(sender As Object, e As EventArgs) Handles btnTop_방사결과.Click
         Gyulkwa(1)
+    End Sub
+
+    Private Sub btnTop_검사결과_Click(sender As Object, e As EventArgs) Handles btnTop_검사결과.Click
+        Gyulkwa(2)
+    End Sub
+
+    ''' <summary>
+    ''' These screens are programs of the suite of their own; each opens for the chosen visit.
+    ''' </summary>
+    Private Sub btnTop_Screen_Click(sender As Object, e As EventArgs) Handles btnTop_EMR뷰어.Click, btnTop_물리기록.Click, btnTop_바코드출력.Click, btnTop_병실현황.Click, btnTop_수술예약.Click, btnTop_예약.Click
+        ScreenOpen(sender.Text, ChartRecord)
+    End Sub
+
+    ''' <summary>
+    ''' The consult menu opens the request (Consultation) or the reply (Report) of the list row.
+    ''' </summary>
+    Private Sub Consultation_Click(sender As Object, e As EventArgs) Handles Consultation.Click, Report.Click
+        Dim jr = Set_JR(Me(dgTabControl.SelectedTabIndex))
+        ScreenOpen(sender.Text, jr, If(sender Is Consultation, $"의뢰 {jr.FromJinchal} : {jr.jdRequest}", $"회신 {jr.Jinchal} : {jr.jdConsult}"))
+    End Sub
+
+    Private Sub ScreenOpen(title As String, jr As cspCalculateStructure.clsCalculateStructure.jrRecord, ParamArray more() As String)
+        Dim fields = New String() {$"차트번호 {jr.Chart}", $"수진자명 {jr.Suname}", $"진료일자 {jr.Ymd}", $"담당의 {jr.Jinchal}"}
+        Call New ComPublic.frmScreen(title, fields.Concat(more).ToArray()).Show(Me)
     End Sub
 
     Private Sub btnTop취소_Click(sender As Object, e As EventArgs) Handles btnTop취소.Click
@@ -398,8 +422,10 @@ Partial Public Class frmOSMain
 
         Select Case tJiwonBtn
             Case 1
-                ' Only button 1 is wired; any other value passes an empty code.
+                ' Any value other than 1 and 2 passes an empty code.
                 mcode = "05" '방사선
+            Case 2
+                mcode = "03" '검사
             Case Else
                 mcode = ""
         End Select
@@ -427,14 +453,14 @@ Partial Public Class frmOSMain
 
                 .dt_STymd.Value = Schedule
 
-                ' The test and blood tabs are hidden so only the radiology result shows.
-                .TabItem_Gaumsa.Visible = False
+                ' The blood tab is hidden, and the test tab shows only for test results.
+                .TabItem_Gaumsa.Visible = (mcode = "03")
                 .TabItem_Blood.Visible = False
 
                 .Show()
             End With
         Else
-            Msg("해당 환자의 방사 기록이 없습니다.", MessageBoxButtons.OK, 1, "")
+            Msg($"해당 환자의 {If(mcode = "03", "검사", "방사")} 기록이 없습니다.", MessageBoxButtons.OK, 1, "")
         End If
 
     End Sub
@@ -531,6 +557,14 @@ Partial Public Class frmOSMain
     Private Sub btnEMRForm_Click(sender As Object, e As EventArgs)
         Dim mBtn As DevComponents.DotNetBar.ButtonItem = CType(sender, DevComponents.DotNetBar.ButtonItem)
         EMRFormLoad(mBtn.Text, CType(mBtn.Tag, String), mBtn.Name)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the EMR form of the item for the chosen visit; the item's name is "F" plus the form
+    ''' code.
+    ''' </summary>
+    Private Sub EMRFormLoad(mrfName As String, kind As String, itemName As String)
+        ScreenOpen(mrfName, ChartRecord, $"{kind} {Mid(itemName, 2)}")
     End Sub
 
     Private Sub txt_Chart_DoubleClick(sender As Object, e As EventArgs) Handles txt_Chart.DoubleClick

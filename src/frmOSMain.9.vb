@@ -31,12 +31,12 @@ Partial Public Class frmOSMain
         ' strVal holds the chart number in characters 1-8, the two-character type code in 9-10,
         ' and the patient name from 11 on. An empty strVal means no patient was picked.
         If strVal <> "" Then
-            txt_Chart.Text = Left(strVal, 8)
+            txt_Chart.Text = Strings.Left(strVal, 8)
             selChart = txt_Chart.Text '선택된것
             Yoyang = Mid(strVal, 9, 2)
             Dim i As Integer
             For i = 0 To TypeComboBox.Items.Count - 1
-                If Left(TypeComboBox.Items(i), 2) = Yoyang Then
+                If Strings.Left(TypeComboBox.Items(i), 2) = Yoyang Then
                     TypeComboBox.Text = TypeComboBox.Items(i)
                     Application.DoEvents()
                     Exit For
@@ -54,15 +54,15 @@ Partial Public Class frmOSMain
                 ' are shown; otherwise the leading digit is dropped. For example, "045" shows
                 ' "45/" plus the sex and "102" shows "102/" plus the sex.
                 ChkDrName = AgeCalculate(TYmd, ChkBirthday)
-                If Val(Left(ChkDrName, 3)) > 100 Then
-                    txtSexAge.Text = Left(ChkDrName, 3) & "/" & ChkSex
+                If Val(Strings.Left(ChkDrName, 3)) > 100 Then
+                    txtSexAge.Text = Strings.Left(ChkDrName, 3) & "/" & ChkSex
                 Else
                     txtSexAge.Text = Mid(ChkDrName, 2, 2) & "/" & ChkSex
                 End If
 
                 ChkJinchal = Dt.Rows(0)("wj_jinchal")
                 For i = 0 To com_Jinchal.Items.Count - 1
-                    If Left(com_Jinchal.Items(i), 2) = ChkJinchal Then
+                    If Strings.Left(com_Jinchal.Items(i), 2) = ChkJinchal Then
                         com_Jinchal.SelectedItem = com_Jinchal.Items(i)
                         Exit For
                     End If
@@ -87,7 +87,7 @@ Partial Public Class frmOSMain
                 If Replace(nBirthday, "-", "").Length < 10 Then
                     nBirthday = ""
                 Else
-                    If Left(nBirthday, 2) = "01" Then
+                    If Strings.Left(nBirthday, 2) = "01" Then
                         nBirthday = CsString.GetCellPhoneFormatString(nBirthday)
                     Else
                         nBirthday = ""
@@ -177,8 +177,8 @@ Partial Public Class frmOSMain
         Dim ChkDrName As String = ""
 
         ChkChart = txt_Chart.Text
-        ChkYh = Left(TypeComboBox.SelectedItem, 2)
-        ChkJinchal = Left(com_Jinchal.SelectedItem, 2)
+        ChkYh = Strings.Left(TypeComboBox.SelectedItem, 2)
+        ChkJinchal = Strings.Left(com_Jinchal.SelectedItem, 2)
 
         TYmd = Format(DateInput.Value, "yyyyMMdd")
 
@@ -335,7 +335,7 @@ Partial Public Class frmOSMain
             Yuhyung = nai(0)
             ChoReJin = nai(1)
             ChoReJin = CellX(Sheet, e.Row, "초재진").Value
-            Drcode = Left(CellX(Sheet, e.Row, "담당의").Value, 2)
+            Drcode = Strings.Left(CellX(Sheet, e.Row, "담당의").Value, 2)
             gRecord = CellX(Sheet, e.Row, "유형").Value
             ' For example, "09:30" becomes "0930", the form jd_time is matched in.
             JinTime = Replace(CellX(Sheet, e.Row, "시간").Value, ":", "")
@@ -347,7 +347,7 @@ Partial Public Class frmOSMain
             lblJinryo.Text = GetYHText(Cal)
 
             ' Receipts live in one table per month, named JRTABLE plus the yyyyMM part of TYmd.
-            tblRcp = JRTABLE & Left(TYmd, 6)
+            tblRcp = JRTABLE & Strings.Left(TYmd, 6)
             CalJin = String.Format("{0}{1}", If(Hanbang, WSREC.MisDir, WSREC.JinryoDir), Cal)
 
 
@@ -490,7 +490,7 @@ Partial Public Class frmOSMain
         If chkjin.Properties.Items.Count <> j Then '전체가 아니면.
             For i = 0 To chkjin.Properties.Items.Count - 1
                 If chkjin.Properties.Items(i).CheckState = CheckState.Checked Then
-                    ChkCheked_jinchal(n) = Left(CType(chkjin.Properties.Items(i).Value, Object).ToString, 2)
+                    ChkCheked_jinchal(n) = Strings.Left(CType(chkjin.Properties.Items(i).Value, Object).ToString, 2)
                     My.Settings.mycomset.Add(ChkCheked_jinchal(n).ToString)
                     n += 1
                 End If
@@ -499,7 +499,7 @@ Partial Public Class frmOSMain
         Else '전체 이면
             ReDim Preserve ChkCheked_jinchal(CInt(chkjin.Properties.Items.Count - 1))
             For i = 0 To chkjin.Properties.Items.Count - 1
-                ChkCheked_jinchal(i) = Left(CType(chkjin.Properties.Items(i).Value, Object).ToString, 2)
+                ChkCheked_jinchal(i) = Strings.Left(CType(chkjin.Properties.Items(i).Value, Object).ToString, 2)
                 My.Settings.mycomset.Add(ChkCheked_jinchal(i).ToString)
             Next
             My.Settings.Save()
@@ -520,7 +520,7 @@ Partial Public Class frmOSMain
         Dim nIndexRows As Integer
         Dim ColumsHeadStr As String
         Dim selectedTabIndex As Integer = dgTabControl.SelectedTabIndex
-        Dim rcspread As FarPoint.Win.Spread.FpSpread = Me.Item(selectedTabIndex)
+        Dim rcspread As FarPoint.Win.Spread.FpSpread = Me(selectedTabIndex)
         ColumsHeadStr = rcspread.ActiveSheet.SheetName
 
         ' The editor gets the position just after the 나이 column, counted from 1.

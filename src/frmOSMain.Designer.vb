@@ -261,7 +261,7 @@ Partial Class frmOSMain
 
 #Region "진료기록 관련 폼을 선언 및 프로퍼티 생성"
 
-    Private _frmPrescription As ComPublic.frmPrescriptions
+    Private _frmPrescription As New ComPublic.frmPrescriptions
     Public frmJiwonResult As ComPublic.frmJiwonResult
     Public frmNurseRecords As ComPublic.frmNurseRecords
     Public frmNurseRecords2 As ComPublic.frmNurseRecords

@@ -7,8 +7,8 @@ Imports FarPoint.Win.Spread.Model
 Imports FarPoint.Win
 
 
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModCommon.clsCommon
+Imports cspModCommon.modCommon
+Imports cspModCommon.clsCommon
 Imports ComPublic.frmPrescriptions
 Imports DevExpress.Utils
 
@@ -231,7 +231,7 @@ Partial Public Class frmOSMain
 
 #End Region
     Public Sub Environment_Setting(ByVal onlyHistory As Boolean, _
-                               ByVal tUsrR As pelnodexVarSetup.clsVarSetup.userRecord, _
+                               ByVal tUsrR As cspVarSetup.clsVarSetup.userRecord, _
                                ByVal tEMRSIGN As Integer, _
                                ByVal tEMRSignFile As String, _
                                ByVal tEMRSignAuto As String, _
