@@ -11,7 +11,6 @@ Namespace ComPublic
         Public ReadOnly sprNurseRecord As New FpSpread With {.Dock = DockStyle.Fill}
         Private ReadOnly lblVisit As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleLeft}
         Private WithEvents btnSave As New Button With {.Text = "저장", .Dock = DockStyle.Right, .Width = 60}
-        Private onlyHistory As Boolean
         Private usr As cspVarSetup.clsVarSetup.userRecord
         Private chart As String = "", ymd As String = ""
 
@@ -42,7 +41,6 @@ Namespace ComPublic
                                        tEMRSignFile As String, tEMRSignAuto As String, nShift As Object, Saup As String, Weibgu As String,
                                        Chart As String, Suname As String, Yuhyung As String, Ymd As String, Jinchal As String, Sex As String,
                                        Nai As String, Ibymd As String, Teymd As String, bsCode As String, Jumin As String)
-            Me.onlyHistory = onlyHistory
             usr = tUsrR
             Me.chart = Trim(Chart & "")
             Me.ymd = Trim(Ymd & "")
