@@ -43,6 +43,12 @@ Public Module Station
         Next
         Answer = DialogResult.Yes
         Messages.Clear()
+        With fentaDex.My.Settings
+            .mycomset = Nothing : .myLSet = Nothing : .byungsil_PrintGubun = Nothing : .byungsil_PrintGubun2 = Nothing : .byungsil_PrintGubun3 = Nothing
+            .Save()
+        End With
+        Dim columns = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "fentaDex")
+        If IO.Directory.Exists(columns) Then IO.Directory.Delete(columns, True)
         For Each t In Rows("SELECT CONCAT(table_schema, '.', table_name) FROM information_schema.tables WHERE table_schema IN ('cs2002', 'jinryo01', 'hjinryo01', 'emr')")
             Exec("DELETE FROM " & t(0).ToString())
         Next
