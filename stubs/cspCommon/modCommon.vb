@@ -80,10 +80,25 @@ Namespace cspModCommon
 
         Public Function TableExist(con As MySqlConnection, x As String, db As String, table As String, Optional flag As Boolean = False) As Boolean
             If String.IsNullOrEmpty(db) OrElse String.IsNullOrEmpty(table) Then Return False
-            Dim sql = "SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = '" & MySqlHelper.EscapeString(db) &
-                      "' AND table_name = '" & MySqlHelper.EscapeString(table) & "'"
-            Dim dt = My_SELECT(con, sql, Nothing)
+            Dim dt = ParamSelect(con, "SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = @0 AND table_name = @1", Nothing, db, table)
             Return dt.Rows.Count > 0 AndAlso CInt(dt.Rows(0)(0)) > 0
+        End Function
+
+        ' A select whose parameters @0, @1 ... take the values.
+        Friend Function ParamSelect(con As MySqlConnection, sql As String, db As String, ParamArray values() As Object) As DataTable
+            Dim dt As New DataTable
+            Try
+                UseDb(con, db)
+                Using cmd As New MySqlCommand(sql, con), da As New MySqlDataAdapter(cmd)
+                    For i = 0 To values.Length - 1
+                        cmd.Parameters.AddWithValue("@" & i, values(i))
+                    Next
+                    da.Fill(dt)
+                End Using
+            Catch ex As Exception
+                ErrLog2("ParamSelect [" & db & "] " & ex.Message & vbLf & sql, False)
+            End Try
+            Return dt
         End Function
 
         ' template "jinryo"/"hjinryo" gives a month table jrYYYYMM; "" the table of that name (digits dropped: sn2024 -> sn).
@@ -251,7 +266,7 @@ Namespace cspModCommon
         End Function
 
         Public Sub LoginLogInsert_Out(key As Integer)
-            My_EXECUTE(myCon, "UPDATE loginlog SET log_out = '" & Now.ToString("yyyyMMddHHmmss") & "' WHERE log_auto = " & key, WSREC.DBDir)
+            ParamSelect(myCon, "UPDATE loginlog SET log_out = @0 WHERE log_auto = @1", WSREC.DBDir, Now.ToString("yyyyMMddHHmmss"), key)
         End Sub
 
         ' Errors go to standard error and the trace listeners; no window.
@@ -337,8 +352,7 @@ Namespace cspModCommon
         ' The user's electronic-signature settings from the users table.
         Public Shared Function Check(user As cspVarSetup.clsVarSetup.userRecord, program As String) As SignInfo
             Dim s As New SignInfo With {.EMRSignFile = "", .EMRSignAuto = ""}
-            Dim dt = My_SELECT(myCon, "SELECT user_emrsign, user_emrsignfile, user_emrsignauto FROM users WHERE user_id = '" &
-                               MySqlHelper.EscapeString(If(user.ID, "")) & "'", WSREC.DBDir)
+            Dim dt = ParamSelect(myCon, "SELECT user_emrsign, user_emrsignfile, user_emrsignauto FROM users WHERE user_id = @0", WSREC.DBDir, If(user.ID, ""))
             If dt.Rows.Count > 0 Then
                 s.EMRSIGN = CInt(myVal(dt.Rows(0)("user_emrsign")))
                 s.EMRSignFile = dt.Rows(0)("user_emrsignfile") & ""
