@@ -117,7 +117,7 @@ Partial Public Class frmOSMain
             For columnIdx As Integer = 0 To docList.Count - 1
                 With docList(columnIdx)
                     Sv.Cells(0, columnIdx).Value = jdList.FindAll(Function(x) x.check = "0" AndAlso x.jinchal = .code).Count
-                    Sv.Cells(1, columnIdx).Value = jdList.FindAll(Function(x) x.check = "1" AndAlso x.jinchal = .code).Count
+                    Sv.Cells(1, columnIdx).Value = jdList.FindAll(Function(x) x.check = "3" AndAlso x.jinchal = .code).Count
                     ' Throws KeyNotFoundException if this doctor's saup was not loaded into dicJr.
                     Sv.Cells(2, columnIdx).Value = dicJr(.saup).FindAll(Function(x) x.Jinchal = .code).Count
                     ' The total is waiting plus in-progress plus finished. For example, 3 + 1 + 5
@@ -278,7 +278,7 @@ AND jr_jinchal IN ('{Join(ToEtc21List.ToArray, "','")}')"
                 End If
                 Dim tjrList =
                     JrData.GetList(dir, table,
-                                          "jr_saup, jr_suname, jr_chart, jr_age, jr_sex, jr_chktime, jr_jinchal, jr_ymd, jr_yuhyung, jr_chojae, jr_indate, jr_time, jr_jy, jr_etc21",
+                                          "jr_saup, jr_suname, jr_chart, jr_age, jr_sex, jr_chktime, jr_jinchal, jr_ymd, jr_yuhyung, jr_chojae, jr_indate, jr_time, jr_jy, jr_etc21, jr_med, jr_inj, jr_pt, jr_lab, jr_xray",
                                           chart)
                 jrList.AddRange(tjrList)
             Next
