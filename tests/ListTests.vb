@@ -116,6 +116,8 @@ Public Class ListTests
                                  Station.Doctor("02", "이의사")
                                  Station.Waiting("00000001", "홍길동")
                                  Station.Waiting("00000002", "김철수", jinchal:="02", time:="093100")
+                                 Finished("00000003", "이영희")
+                                 Finished("00000004", "박민수", jinchal:="02")
                              End Sub)
         Assert.AreEqual("00000001,00000002", Charts(f.sprOutdg0.Sheets(0)))
         f.chkjin.Properties.Items(1).CheckState = CheckState.Checked
@@ -133,5 +135,7 @@ Public Class ListTests
         Assert.AreEqual("Unchecked,Checked", String.Join(",", f.chkjin.Properties.Items.Select(Function(i) i.CheckState.ToString())))
         Assert.IsFalse(f.chk_jrchkAll.Checked)
         Assert.AreEqual("00000002", Charts(f.sprOutdg0.Sheets(0)))
+        f.dgTabControl.SelectedTabIndex = 1
+        Assert.AreEqual("00000004", Charts(f.sprOutdg1.Sheets(0)))
     End Sub
 End Class
