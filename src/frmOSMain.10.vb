@@ -278,7 +278,7 @@ AND jr_jinchal IN ('{Join(ToEtc21List.ToArray, "','")}')"
                 End If
                 Dim tjrList =
                     JrData.GetList(dir, table,
-                                          "jr_saup, jr_suname, jr_chart, jr_age, jr_sex, jr_chktime, jr_jinchal, jr_ymd, jr_yuhyung, jr_chojae, jr_indate, jr_time, jr_jy, jr_etc21, jr_med, jr_inj, jr_pt, jr_lab, jr_xray",
+                                          "jr_saup, jr_suname, jr_chart, jr_age, jr_sex, jr_chktime, jr_jinchal, jr_ymd, jr_yuhyung, jr_chojae, jr_indate, jr_time, jr_jy, jr_etc21",
                                           chart)
                 jrList.AddRange(tjrList)
             Next

@@ -59,10 +59,10 @@ Public Class ListTests
     End Sub
 
     <Test>
-    Public Sub FinishedList_ShowsJrRowsWithOrdersAndPayment()
+    Public Sub FinishedList_ShowsJrRowsWithPayment()
         Dim f = Station.Open(Sub()
                                  Station.Doctor("01", "김의사")
-                                 Finished("00000003", "이영희", more:=", jr_med = '1', jr_xray = '1'")
+                                 Finished("00000003", "이영희")
                                  Finished("00000004", "박민수")
                                  Finished("00000005", "최지우", more:=", jr_dc = '1'")
                                  Station.Exec($"INSERT INTO cs2002.sd (sd_chart, sd_ymd) VALUES ('00000003', '{Station.Today}'), ('00000004', '{Station.Today}')")
@@ -71,9 +71,9 @@ Public Class ListTests
         f.dgTabControl.SelectedTabIndex = 1
         Dim sv = f.sprOutdg1.Sheets(0)
         Assert.AreEqual("00000003,00000004", Charts(sv))
-        Dim shown = {"구분", "차트번호", "수진자명", "유형", "나이", "초재진", "담당의", "시간", "상태", "수납", "약", "주사", "방사"}.Select(Function(t) Cell(sv, 0, t))
-        Assert.AreEqual("양방|00000003|이영희|보험|F/30|초진|01 김의사|10:15:00|완료|완료|●||●", String.Join("|", shown))
-        Assert.AreEqual("박민수|대기|", Cell(sv, 1, "수진자명") & "|" & Cell(sv, 1, "수납") & "|" & Cell(sv, 1, "약"))
+        Dim shown = {"구분", "차트번호", "수진자명", "유형", "나이", "초재진", "담당의", "시간", "상태", "수납"}.Select(Function(t) Cell(sv, 0, t))
+        Assert.AreEqual("양방|00000003|이영희|보험|F/30|초진|01 김의사|10:15:00|완료|완료", String.Join("|", shown))
+        Assert.AreEqual("박민수|대기", Cell(sv, 1, "수진자명") & "|" & Cell(sv, 1, "수납"))
     End Sub
 
     <Test>
