@@ -188,8 +188,8 @@ Partial Public Class frmOSMain
     End Sub
 
     Private Sub btnTop종료_Click(sender As Object, e As EventArgs) Handles btnTop종료.Click
-        ' Closing is done by disposing the form.
-        Dispose()
+        ' Close raises FormClosed, which writes the logout time and disposes the form.
+        Close()
     End Sub
 
     Private Sub btnNew_Click_1(sender As Object, e As EventArgs) Handles btnNew.Click
@@ -199,7 +199,7 @@ Partial Public Class frmOSMain
     End Sub
 
     Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btnExit.Click
-        Dispose()
+        Close()
     End Sub
 
     Private Sub btnDispalySave_Click(sender As Object, e As EventArgs) Handles btnDispalySave.Click

@@ -545,7 +545,7 @@ Partial Public Class frmOSMain
         If mustLoad OrElse once = False Then
             Application.DoEvents()
             cspControls.cls스프레드칼럼수정.SettingLoad_AllSheet(spread, PGNAME)
-            Call ByungsilPrintGubunSet()
+            Call MakeChkPrintGu()
             once = True
         End If
     End Sub
