@@ -1,6 +1,8 @@
 Imports System.Reflection
 Imports cspModCommon
 
+<Assembly: SetCulture("ko-KR")>
+
 ''' <summary>
 ''' Opens the station as the launcher does, answers its messages and puts rows in the test
 ''' database (made afresh from src/db by tests/run.sh).
