@@ -15,10 +15,10 @@ Partial Public Class frmOSMain
                 ' shows as "09:30:15".
                 .Cells(row, .Columns("시간").Index).Value = $"{Mid(jr.inDate, 9, 2)}:{Mid(jr.inDate, 11, 2)}:{Mid(jr.inDate, 13, 2)}"
                 .Cells(row, .Columns("상태").Index).Value = "완료"
-                ' The lambda writes into CurrentSheet through the enclosing With. The column
-                ' numbers are fixed positions and must match the sheet layout.
+                ' The lambda writes into CurrentSheet through the enclosing With, into the column
+                ' tagged sCol.
                 Dim InitSubColValue = Sub(r As Int32, sCol As String, nCol As Int32)
-                                          .Cells(r, nCol).Value = jr.GetColumnValue(sCol)
+                                          .Cells(r, .Columns(sCol).Index).Value = jr.GetColumnValue(sCol)
                                       End Sub
                 InitSubColValue(row, "약", 3)
                 InitSubColValue(row, "주사", 4)

@@ -376,7 +376,7 @@ Sele:
             If e.ColumnHeader = True AndAlso e.ActualRowLayoutIndex > 0 Then
                 Dim spr = Me.spr(1)
 
-                If e.Column > 1 Then
+                If e.Column > spr.Columns("보").Index Then
 
                     modComSpread.SprHeader_Ctrl(Me(1), e.Column, cmbSearch1, Me(1).ActiveSheetIndex)
                     cmbSearch1.DropDownWidth = 60
@@ -408,7 +408,7 @@ Sele:
                     cmbSearch1.Visible = True
                     cmbSearch1.Focus()
 
-                ElseIf e.Column = 1 Then
+                ElseIf e.Column = spr.Columns("보").Index Then
                     Dim ts$ = Trim(spr.ColumnHeader.Cells(e.Row, e.Column).Text)
 Sele:
                     If ts = "" Then
@@ -425,8 +425,8 @@ Sele:
         End If
     End Sub
     ''' <summary>
-    ''' Unlike the other two lists, a click on column 1 here toggles the flag from any header row. A
-    ''' plain cell click also hides the filter combo.
+    ''' As on the other two lists, only the second header row filters. A plain cell click also
+    ''' hides the filter combo.
     ''' </summary>
     Private Sub sprOutdg0_CellClick(sender As Object, e As CellClickEventArgs) Handles sprOutdg0.CellClick
 
@@ -473,7 +473,7 @@ Sele:
                         cmbSearch.Visible = True
                         cmbSearch.Focus()
                     End If
-                ElseIf e.Column = 1 Then
+                ElseIf e.Column = 1 AndAlso e.ActualRowLayoutIndex > 0 Then
                     Dim ts$ = Trim(spr.ColumnHeader.Cells(e.Row, e.Column).Text)
 Sele:
                     If ts = "" Then

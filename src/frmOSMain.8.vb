@@ -56,7 +56,7 @@ Partial Public Class frmOSMain
         '0~9  '.  : 숫자만 입력되도록
         If (e.KeyChar = Convert.ToChar(8) Or
             (e.KeyChar >= "."C And e.KeyChar < ":"C) _
-            Or e.KeyChar = Convert.ToChar(Keys.Divide) Or e.KeyChar = Convert.ToChar(46)) = False Then
+            Or e.KeyChar = "/"c Or e.KeyChar = Convert.ToChar(46)) = False Then
             e.Handled = True
         End If
     End Sub

@@ -284,11 +284,11 @@ Partial Public Class frmOSMain
                     For iRowIndex = 0 To .RowCount - 1
                         If .Rows(iRowIndex).Visible = True Then
                             '2021-11-11 대소문자 구분없음으로 변경.
-                            Dim CellStrValue As String = Trim(.Cells(iRowIndex, selectedColumn).Value)
+                            Dim CellStrValue As String = Trim(.Cells(iRowIndex, iColumnIndex).Value)
                             Chkspread보(spr, sSearchText, iRowIndex, iColumnIndex, CellStrValue)
 
                             '2021-10-06  1st 칼럼이 아닐경우만..(변경)
-                            If selectedColumn > 1 Then
+                            If iColumnIndex > .Columns("보").Index Then
                                 If CellStrValue.IndexOf(sSearchText, 0, CellStrValue.Length, StringComparison.InvariantCultureIgnoreCase) = -1 Then
                                     .Rows(iRowIndex).Visible = False
                                 End If
@@ -318,9 +318,9 @@ Partial Public Class frmOSMain
         With sprID
             If Not Me.Visible Then Exit Sub
             Sheet = .ActiveSheet
-            ' Only a click in column 1 reads the hold checkbox. A click in any other column leaves
-            ' sbGbn at "0".
-            If e.Column = 1 Then
+            ' Only a click in the hold column (1 on the waiting list, 2 on the finished list) reads
+            ' the hold checkbox. A click in any other column leaves sbGbn at "0".
+            If e.Column = Sheet.Columns("보").Index Then
                 If CellX(Sheet, e.Row, "보").Value = "True" Then
                     sbGbn = "1"
                 Else
