@@ -57,10 +57,16 @@ Public Class NoteVitalFilterTests
         StringAssert.Contains("\b", Station.Scalar("SELECT wj_rtf FROM cs2002.wj WHERE wj_chart = '00000001'"))
         CollectionAssert.AreEqual({"해당환자의 특이사항이 저장되었습니다."}, Station.Messages)
 
-        f.rtb_C02.Text = "수정"
+        f.rtb_C02.Text = "수정 알레르기"
+        f.rtb_C02.SelectAll()
+        Station.Invoke(f, "btn_FontBold_Click", Nothing, EventArgs.Empty)
         Station.Invoke(f, "btnChamgoSave_Click", Nothing, EventArgs.Empty)
-        Assert.AreEqual("수정", Station.Scalar("SELECT wj_chamgo FROM cs2002.wj WHERE wj_chart = '00000001'"))
+        Assert.AreEqual("수정 알레르기", Station.Scalar("SELECT wj_chamgo FROM cs2002.wj WHERE wj_chart = '00000001'"))
         Assert.AreEqual(2, Station.Messages.Count)
+        Pick(f, "00000001")
+        f.rtb_C02.SelectAll()
+        Assert.AreEqual("수정 알레르기", f.rtb_C02.Text.TrimEnd())
+        Assert.IsTrue(f.rtb_C02.SelectionFont.Bold)
     End Sub
 
     ' Job 12: clicking the empty date stamps now; saving writes the row and reloads the sheet.

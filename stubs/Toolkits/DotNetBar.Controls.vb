@@ -216,6 +216,18 @@ Namespace Global.DevComponents.DotNetBar.Controls
     Public Class RichTextBoxEx
         Inherits RichTextBox
         Public ReadOnly Property BackgroundStyle As New ElementStyle
+
+        ' Mono writes a character past 255 as \'XXXX or \\'XXXX (its code in hex), which no reader takes back (Korean notes
+        ' came back as other letters); RTF's form is \uN?. Only codes of characters in the text are taken as such.
+        Public Shadows Property Rtf As String
+            Get
+                Return System.Text.RegularExpressions.Regex.Replace(MyBase.Rtf, "\\{1,2}'([0-9A-F]{4})",
+                    Function(m) If(Text.Contains(ChrW(Convert.ToInt32(m.Groups(1).Value, 16))), "\u" & (Convert.ToInt32(m.Groups(1).Value, 16) << 16 >> 16) & "?", m.Value))
+            End Get
+            Set(value As String)
+                MyBase.Rtf = value
+            End Set
+        End Property
     End Class
 
     Public Class Line

@@ -273,6 +273,7 @@ Namespace Global.DevComponents.DotNetBar
     End Class
 
     ' Invisible at run time; SetContextMenuEx gives a control a right-click menu made of an item's sub-items.
+    ' Opening the menu focuses the control, as a right click does on Windows (the station's text menu acts on the focused box).
     Public Class ContextMenuBar
         Inherits Control
         Implements ISupportInitialize
@@ -291,6 +292,7 @@ Namespace Global.DevComponents.DotNetBar
             Dim cms As New ContextMenuStrip With {.Font = Font}
             BaseItem.FillMenu(cms.Items, item.SubItems)
             AddHandler cms.Opening, Sub(s As Object, e As CancelEventArgs)
+                                        c.Focus()
                                         cms.Items.Clear()
                                         BaseItem.FillMenu(cms.Items, item.SubItems)
                                         e.Cancel = False
