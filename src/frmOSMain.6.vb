@@ -496,6 +496,7 @@ Sele:
     Private Sub txtSearchDg_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSearchDg.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
+                If Trim(txtSearchDg.Text) = "" Then Exit Sub
                 If IsNumeric(txtSearchDg.Text) Then
                     Dim str As String = txtSearchDg.Text
 
@@ -535,7 +536,7 @@ Sele:
     End Sub
 
     Private Sub btnSearchDg_Click(sender As Object, e As EventArgs) Handles btnSearchDg.Click
-
+        If Trim(txtSearchDg.Text) = "" Then Exit Sub
         If dgTabControl.SelectedTabIndex = 0 Then
 
             If SearchDg(0) Then

@@ -53,7 +53,7 @@ Partial Public Class frmOSMain
             SQL = SQL & " a.jd_nai, a.jd_er, a.jd_med, a.jd_inj, a.jd_lab, a.jd_xray, a.jd_pt, a.jd_sayu "
             SQL = SQL & " FROM jd a, doctor b "
             SQL = SQL & " WHERE a.jd_jinchal = b.doctor_code And a.jd_ymd = '" & SearchYmd & "' "
-            If chkjin.Properties.Items.Count <> ChkjinCount Then
+            If ChkjinCount > 0 AndAlso chkjin.Properties.Items.Count <> ChkjinCount Then
                 If ChkjinCount = 0 Then
                     SQL = SQL & " AND a.jd_jinchal = '" & JinChalCodeArray(ChkjinCount) & "'  "
                 Else
@@ -100,7 +100,7 @@ Partial Public Class frmOSMain
             SQL = " SELECT a.jr_suname, a.jr_chart, a.jr_age, a.jr_sex, a.jr_jinchal, b.doctor_myung, a.jr_yuhyung, a.jr_indate, a.jr_jy"
             SQL = SQL & " FROM " & SetSaupRecord(1).DBName & ".jr" & Ymd & " a, " & WSREC.DBDir & ".doctor b "
             SQL = SQL & " WHERE a.jr_jinchal = b.doctor_code AND jr_weibgu = '2' AND jr_ymd = '" & Format(DateInput.Value, "yyyyMMdd") & "' "
-            If chkjin.Properties.Items.Count = ChkjinCount Then
+            If ChkjinCount > 0 AndAlso chkjin.Properties.Items.Count <> ChkjinCount Then
                 If ChkjinCount = 0 Then
                     SQL = SQL & " AND a.jr_jinchal = '" & JinChalCodeArray(ChkjinCount) & "'  "
                 Else
@@ -123,7 +123,7 @@ Partial Public Class frmOSMain
                 SQL = SQL & " FROM " & SetSaupRecord(2).DBName & ".jr" & Ymd & " a, " & WSREC.DBDir & ".doctor b "
                 SQL = SQL & " WHERE a.jr_jinchal = b.doctor_code AND jr_weibgu = '2' AND jr_ymd = '" & Format(DateInput.Value, "yyyyMMdd") & "' "
 
-                If chkjin.Properties.Items.Count = ChkjinCount Then
+                If ChkjinCount > 0 AndAlso chkjin.Properties.Items.Count <> ChkjinCount Then
                     If ChkjinCount = 0 Then
                         SQL = SQL & " AND a.jr_jinchal = '" & JinChalCodeArray(ChkjinCount) & "'  "
                     Else
@@ -145,7 +145,7 @@ Partial Public Class frmOSMain
                     SQL = SQL & " FROM " & SetSaupRecord(3).DBName & ".jr" & Ymd & " a, " & WSREC.DBDir & ".doctor b "
                     SQL = SQL & " WHERE a.jr_jinchal = b.doctor_code AND jr_weibgu = '2' AND jr_ymd = '" & Format(DateInput.Value, "yyyyMMdd") & "' "
 
-                    If chkjin.Properties.Items.Count = ChkjinCount Then
+                    If ChkjinCount > 0 AndAlso chkjin.Properties.Items.Count <> ChkjinCount Then
                         If ChkjinCount = 0 Then
                             SQL = SQL & " AND a.jr_jinchal = '" & JinChalCodeArray(ChkjinCount) & "'  "
                         Else
@@ -167,7 +167,7 @@ Partial Public Class frmOSMain
                         SQL = SQL & " FROM " & SetSaupRecord(4).DBName & ".jr" & Ymd & " a, " & WSREC.DBDir & ".doctor b "
                         SQL = SQL & " WHERE a.jr_jinchal = b.doctor_code AND jr_weibgu = '2' AND jr_ymd = '" & Format(DateInput.Value, "yyyyMMdd") & "' "
 
-                        If chkjin.Properties.Items.Count = ChkjinCount Then
+                        If ChkjinCount > 0 AndAlso chkjin.Properties.Items.Count <> ChkjinCount Then
                             If ChkjinCount = 0 Then
                                 SQL = SQL & " AND a.jr_jinchal = '" & JinChalCodeArray(ChkjinCount) & "'  "
                             Else
@@ -196,7 +196,7 @@ AfterIn2:
             If dt.Rows.Count <> 0 Then
                 With Me(tab).Sheets(0)
                     For i As Integer = 0 To .RowCount - 1
-                        If .Cells(i, 2).Value = dt.Rows(0)("jr_chart") Then
+                        If .Cells(i, .Columns("차트번호").Index).Value = dt.Rows(0)("jr_chart") Then
                             Me(tab).ShowRow(1, i, FarPoint.Win.Spread.VerticalPosition.Nearest)
                             Me(tab).ActiveSheet.SetActiveCell(i, 3)
                         End If

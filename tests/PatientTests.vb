@@ -1,0 +1,99 @@
+Imports cspModCommon
+Imports FarPoint.Win.Spread
+
+''' <summary>
+''' Jobs 7 to 10: selecting, finding and looking up a patient, and the visit calendar.
+''' </summary>
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class PatientTests
+
+    <SetUp>
+    Public Sub KoreanDates()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
+    End Sub
+
+    Private Shared Sub Visit(chart As String, dd As String, Optional chojae As String = "2", Optional jinchal As String = "01", Optional weibgu As String = "2", Optional yuhyung As String = "04", Optional caltext As String = "")
+        Station.Exec($"INSERT INTO jinryo01.jr{Station.Month} SET jr_saup = '01', jr_weibgu = '{weibgu}', jr_ymd = '{Station.Month}{dd}', jr_dd = '{dd}', jr_chart = '{chart}', jr_suname = '홍길동', jr_sex = 'M', jr_age = '041', jr_yuhyung = '{yuhyung}', jr_jinchal = '{jinchal}', jr_chojae = '{chojae}', jr_caltext = '{caltext}'")
+    End Sub
+
+    Private Shared Function Day(f As fentaDex.frmOSMain, ymd As String) As Integer()
+        Return DirectCast(f.CalendarSpread.Sheets(0).Tag, Dictionary(Of String, Integer()))(ymd)
+    End Function
+
+    <Test>
+    Public Sub SelectRow_FillsPatientCalendarVitalsAndNurseRecord()
+        Dim f = Station.Open(Sub()
+                                 Station.Doctor("01", "김의사")
+                                 Station.Patient("00000123", "홍길동")
+                                 Station.Exec("UPDATE cs2002.wj SET wj_chamgo = '페니실린 알레르기' WHERE wj_chart = '00000123'")
+                                 Station.Exec("INSERT INTO cs2002.sjc SET sjc_chart = '00000123', sjc_index = '0', sjc_jc = '고혈압'")
+                                 Station.Exec($"INSERT INTO cs2002.kc SET kc_chart = '00000123', kc_yuhyung = '04', kc_ymd = '{Station.Today}', kc_kctime = '0930', kc_1 = '120'")
+                                 Station.Waiting("00000123", "홍길동")
+                                 Visit("00000123", Station.Today.Substring(6), "1")
+                                 TableCreate(myCon, "", "cs2002", "nso")
+                                 Station.Exec($"INSERT INTO cs2002.nso SET nso_ymd = '{Station.Today}', nso_chart = '00000123', nso_code = 'A', nso_neyong = '활력징후 측정', nso_indate = '{Station.Today}093000'")
+                             End Sub)
+        Dim sv = f.sprOutdg0.Sheets(0)
+        Assert.AreEqual(1, sv.RowCount)
+        sv.SetActiveCell(0, 3)
+        Station.Invoke(f, "sprOutdg0_CellDoubleClick_1", f.sprOutdg0, New CellClickEventArgs(0, 3, MouseButtons.Left))
+        Assert.AreEqual("00000123", f.txt_Chart.Text)
+        Assert.AreEqual("홍길동", f.txt_Suname.Text)
+        Assert.AreEqual("M/41", f.txtSexAge.Text)
+        Assert.AreEqual("010-1234-5678", f.txtHp.Text)
+        Assert.AreEqual("1985-03-12", f.txtBirth.Text)
+        Assert.AreEqual("04 보    험", f.TypeComboBox.Text)
+        Assert.AreEqual("01 김의사", f.com_Jinchal.Text)
+        Assert.AreEqual("페니실린 알레르기", f.rtb_C02.Text)
+        Assert.AreEqual("고혈압", f.ResultTextBox.Text)
+        Assert.AreEqual("120", f.CbskSpread.Sheets(0).Cells(1, 2).Text)
+        Assert.AreEqual("041", f.ChartRecord.Age) ' read from the jr row of the visit
+        Assert.AreEqual("활력징후 측정", f.frmNurseRecords.sprNurseRecord.Sheets(0).Cells(0, 2).Text)
+        Dim rc = Day(f, Station.Today)
+        Assert.AreEqual(Drawing.ColorTranslator.FromOle(&HC0C0FF), f.CalendarSpread.Sheets(0).Cells(rc(0), rc(1)).BackColor)
+    End Sub
+
+    <Test>
+    Public Sub SearchWaiting_PadsNumberSelectsAndLoadsRow()
+        Dim f = Station.Open(Sub()
+                                 Station.Doctor("01", "김의사")
+                                 Station.Patient("00000123", "홍길동")
+                                 Station.Patient("00000456", "이몽룡")
+                                 Station.Waiting("00000456", "이몽룡", time:="090000")
+                                 Station.Waiting("00000123", "홍길동", time:="100000")
+                             End Sub)
+        f.txtSearchDg.Text = "123"
+        Station.Invoke(f, "txtSearchDg_KeyDown", f.txtSearchDg, New KeyEventArgs(Keys.Enter))
+        Assert.AreEqual(1, f.sprOutdg0.Sheets(0).ActiveRowIndex)
+        Assert.AreEqual("00000123", f.txt_Chart.Text)
+        Assert.AreEqual("홍길동", f.txt_Suname.Text)
+        Assert.IsEmpty(Station.Messages)
+    End Sub
+
+    <Test>
+    Public Sub SearchDg_ByNameInCheckedRooms_NotFoundAndBlank()
+        Dim f = Station.Open(Sub()
+                                 Station.Doctor("01", "김의사")
+                                 Station.Doctor("02", "박의사")
+                                 Station.Patient("00000123", "홍길동")
+                                 Station.Patient("00000456", "이몽룡")
+                                 Station.Waiting("00000123", "홍길동", time:="090000")
+                                 Station.Waiting("00000456", "이몽룡", jinchal:="02", time:="100000")
+                             End Sub)
+        f.txtSearchDg.Text = "몽룡"
+        Station.Invoke(f, "btnSearchDg_Click", f.btnSearchDg, EventArgs.Empty)
+        Assert.AreEqual("00000456", f.txt_Chart.Text)
+
+        f.chkjin.Properties.Items(0).CheckState = CheckState.Checked
+        f.txtSearchDg.Text = "몽룡"
+        Station.Invoke(f, "txtSearchDg_KeyDown", f.txtSearchDg, New KeyEventArgs(Keys.Enter))
+        Assert.AreEqual({"해당환자가 존재하지 않습니다!!!"}, Station.Messages)
+
+        Station.Messages.Clear()
+        f.txtSearchDg.Text = "  "
+        Station.Invoke(f, "txtSearchDg_KeyDown", f.txtSearchDg, New KeyEventArgs(Keys.Enter))
+        Station.Invoke(f, "btnSearchDg_Click", f.btnSearchDg, EventArgs.Empty)
+        Assert.IsEmpty(Station.Messages)
+        Assert.AreEqual("00000456", f.txt_Chart.Text)
+    End Sub
+End Class
