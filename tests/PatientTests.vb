@@ -96,4 +96,74 @@ Public Class PatientTests
         Assert.IsEmpty(Station.Messages)
         Assert.AreEqual("00000456", f.txt_Chart.Text)
     End Sub
+
+    ''' <summary>
+    ''' Double-clicks the chart box and answers the patient search dialog: finds the text (one row is picked at once).
+    ''' </summary>
+    Private Shared Sub LookUp(f As fentaDex.frmOSMain, find As String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim d As Object = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "frmSeek")
+                               If d Is Nothing Then Return
+                               t.Stop()
+                               d.txtFind.Text = find
+                               d.Find()
+                               If d.DialogResult = DialogResult.None Then d.DialogResult = DialogResult.Cancel
+                           End Sub
+        t.Start()
+        Station.Invoke(f, "txt_Chart_DoubleClick", f.txt_Chart, EventArgs.Empty)
+        t.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub LookUp_LoadsPickedPatientAsOnSelect()
+        Dim f = Station.Open(Sub()
+                                 Station.Doctor("01", "김의사")
+                                 Station.Patient("00000123", "홍길동", hp:="0101234567")
+                                 Station.Exec("INSERT INTO cs2002.sjc SET sjc_chart = '00000123', sjc_index = '0', sjc_jc = '당뇨'")
+                                 Station.Exec($"INSERT INTO cs2002.kc SET kc_chart = '00000123', kc_yuhyung = '04', kc_ymd = '{Station.Today}', kc_kctime = '1000', kc_1 = '130'")
+                                 Visit("00000123", Station.Today.Substring(6), "2")
+                             End Sub)
+        LookUp(f, "123")
+        Assert.IsEmpty(Station.Messages)
+        Assert.AreEqual("00000123", f.txt_Chart.Text)
+        Assert.AreEqual("홍길동", f.txt_Suname.Text)
+        Assert.AreEqual("04 보    험", f.TypeComboBox.Text)
+        Assert.AreEqual("01 김의사", f.com_Jinchal.Text)
+        Assert.AreEqual(Mid(AgeCalculate(Station.Today, "19850312"), 2, 2) & "/M", f.txtSexAge.Text)
+        Assert.AreEqual("010-123-4567", f.txtHp.Text)
+        Assert.AreEqual("1985-03-12", f.txtBirth.Text)
+        Assert.AreEqual("당뇨", f.ResultTextBox.Text)
+        Assert.AreEqual("130", f.CbskSpread.Sheets(0).Cells(1, 2).Text)
+        Assert.AreEqual("041", f.ChartRecord.Age)
+        Dim rc = Day(f, Station.Today)
+        Assert.AreEqual(Drawing.ColorTranslator.FromOle(&H80C0FF), f.CalendarSpread.Sheets(0).Cells(rc(0), rc(1)).BackColor)
+    End Sub
+
+    <Test>
+    Public Sub LookUp_AgeAndPhoneRules_NoPick_NoRight()
+        Dim f = Station.Open(Sub()
+                                 Station.Doctor("01", "김의사")
+                                 Station.Patient("00000001", "노인", birthday:="19000101", hp:="0212345678")
+                                 Station.Patient("00000002", "아이", birthday:=Date.Today.AddYears(-6).AddDays(-1).ToString("yyyyMMdd"), hp:="010-1234")
+                                 Station.Patient("00000003", "청년", birthday:="20000101", hp:="01098765432")
+                             End Sub)
+        LookUp(f, "00000001")
+        Assert.AreEqual(Strings.Left(AgeCalculate(Station.Today, "19000101"), 3) & "/M", f.txtSexAge.Text)
+        Assert.AreEqual("", f.txtHp.Text)
+        LookUp(f, "00000002")
+        Assert.AreEqual("06/M", f.txtSexAge.Text)
+        Assert.AreEqual("", f.txtHp.Text)
+        LookUp(f, "00000003")
+        Assert.AreEqual("010-9876-5432", f.txtHp.Text)
+        Assert.IsEmpty(Station.Messages)
+
+        LookUp(f, "없는사람")
+        Assert.AreEqual({"환자를 선택해 주세요!!"}, Station.Messages)
+
+        f = Station.Open(aSelect:="0")
+        LookUp(f, "00000003")
+        Assert.AreEqual({"김간호님은 `조회`권한이 없습니다.!!" & vbCrLf & vbCrLf & "권한관리자에게 문의하세요.!!"}, Station.Messages)
+        Assert.AreEqual("", f.txt_Chart.Text)
+    End Sub
 End Class
