@@ -166,4 +166,94 @@ Public Class PatientTests
         Assert.AreEqual({"김간호님은 `조회`권한이 없습니다.!!" & vbCrLf & vbCrLf & "권한관리자에게 문의하세요.!!"}, Station.Messages)
         Assert.AreEqual("", f.txt_Chart.Text)
     End Sub
+
+    Private Shared Function Tip(f As fentaDex.frmOSMain, rc As Integer(), Optional left As Integer = 0) As String
+        Dim e As New TextTipFetchEventArgs(rc(0), rc(1) - left)
+        Station.Invoke(f, "sprCal_TextTipFetch", f.CalendarSpread, e)
+        Return If(e.ShowTip, e.TipText, Nothing)
+    End Function
+
+    Private Shared Function Cell(f As fentaDex.frmOSMain, ymd As String, Optional left As Integer = 0) As FarPoint.Win.Spread.Cell
+        Dim rc = Day(f, ymd)
+        Return f.CalendarSpread.Sheets(0).Cells(rc(0), rc(1) - left)
+    End Function
+
+    <Test>
+    Public Sub Calendar_MonthTodayPickAndDayChangeDateAndLists()
+        Dim other = Date.Today.AddDays(If(Date.Today.Day > 14, -7, 7))
+        Dim f = Station.Open(Sub()
+                                 Station.Doctor("01", "김의사")
+                                 Station.Patient("00000123", "홍길동")
+                                 Station.Waiting("00000123", "홍길동")
+                                 Visit("00000123", Station.Today.Substring(6), "1")
+                             End Sub)
+        f.sprOutdg0.Sheets(0).SetActiveCell(0, 3)
+        Station.Invoke(f, "sprOutdg0_KeyDown", f.sprOutdg0, New KeyEventArgs(Keys.Enter))
+        Station.Invoke(f, "dtiYmd_ButtonCustomClick", f.DateInput, EventArgs.Empty)
+        Assert.AreEqual(Date.Today.AddMonths(1), f.DateInput.Value.Date)
+        Assert.AreEqual(Color.Empty, Cell(f, Date.Today.AddMonths(1).ToString("yyyyMMdd")).BackColor)
+        Station.Invoke(f, "dtiYmd_ButtonCustom2Click", f.DateInput, EventArgs.Empty)
+        Assert.AreEqual(Date.Today, f.DateInput.Value.Date)
+        Assert.AreEqual(Drawing.ColorTranslator.FromOle(&HC0C0FF), Cell(f, Station.Today).BackColor)
+
+        Dim rc = Day(f, other.ToString("yyyyMMdd"))
+        f.CalendarSpread.Sheets(0).SetActiveCell(rc(0), rc(1) - 1)
+        Station.Invoke(f, "sprCal_CellDoubleClick", f.CalendarSpread, New CellClickEventArgs(rc(0), rc(1) - 1, MouseButtons.Left))
+        Assert.AreEqual(other, f.DateInput.Value.Date)
+        Assert.AreEqual("", f.txt_Chart.Text)
+        Assert.AreEqual(0, f.sprOutdg0.Sheets(0).RowCount)
+
+        Station.Invoke(f, "btnToday_Click", f.btnToday, EventArgs.Empty)
+        Assert.AreEqual(Date.Today, f.DateInput.Value.Date)
+        Assert.AreEqual(1, f.sprOutdg0.Sheets(0).RowCount)
+
+        f.DateInput.Value = other
+        Station.Invoke(f, "dtiYmd_PopupOpen", f.DateInput, EventArgs.Empty)
+        Assert.AreEqual(0, f.sprOutdg0.Sheets(0).RowCount)
+        Assert.IsTrue(Cell(f, other.ToString("yyyyMMdd")).Font.Bold)
+    End Sub
+
+    <Test>
+    Public Sub Calendar_DayColoursVisitCodesOtherDepartmentOtherRoomAndTips()
+        Dim first = New Date(Date.Today.Year, Date.Today.Month, 1)
+        Dim days = Enumerable.Range(0, 28).Select(Function(i) first.AddDays(i)).Where(Function(d) d <> Date.Today).ToList()
+        Dim sunday = days.First(Function(d) d.DayOfWeek = DayOfWeek.Sunday), saturday = days.First(Function(d) d.DayOfWeek = DayOfWeek.Saturday)
+        Dim weekdays = days.Where(Function(d) d.DayOfWeek <> DayOfWeek.Sunday AndAlso d.DayOfWeek <> DayOfWeek.Saturday).ToList()
+        Dim ymd = Function(i As Integer) weekdays(i).ToString("yyyyMMdd")
+        Dim f = Station.Open(Sub()
+                                 Station.Doctor("01", "김의사")
+                                 Station.Doctor("02", "박의사")
+                                 Station.Patient("00000123", "홍길동")
+                                 Station.Waiting("00000123", "홍길동")
+                                 Station.Exec($"INSERT INTO cs2002.gh SET gh_ymd = '{ymd(0)}', gh_saup = '00'")
+                                 Visit("00000123", ymd(1).Substring(6), "3", caltext:="IP")
+                                 Visit("00000123", ymd(2).Substring(6), "a")
+                                 Visit("00000123", ymd(3).Substring(6), "2", weibgu:="1")
+                                 Visit("00000123", ymd(4).Substring(6), "2", jinchal:="02")
+                                 Visit("00000123", ymd(5).Substring(6), "2", yuhyung:="05")
+                             End Sub)
+        Station.Invoke(f, "sprOutdg0_CellDoubleClick_1", f.sprOutdg0, New CellClickEventArgs(0, 3, MouseButtons.Left))
+
+        Assert.AreEqual(Color.Red, Cell(f, sunday.ToString("yyyyMMdd")).ForeColor)
+        Assert.AreEqual(Color.Blue, Cell(f, saturday.ToString("yyyyMMdd")).ForeColor)
+        Assert.AreEqual(Color.Red, Cell(f, ymd(0)).ForeColor)
+        Assert.AreEqual(Color.Black, Cell(f, ymd(1)).ForeColor)
+        Assert.AreEqual(Color.DarkGray, Cell(f, first.AddDays(-1).ToString("yyyyMMdd")).ForeColor)
+        Assert.IsTrue(Cell(f, Station.Today).Font.Bold)
+        Assert.AreEqual(Color.YellowGreen, Cell(f, Station.Today, 1).Border.Left.Color)
+        Assert.AreEqual(Color.YellowGreen, Cell(f, Station.Today).Border.Right.Color)
+
+        Assert.AreEqual(Drawing.ColorTranslator.FromOle(&HC0C0), Cell(f, ymd(1)).BackColor)
+        Assert.AreEqual("IP", Cell(f, ymd(1), 1).Text)
+        Assert.AreEqual(Drawing.ColorTranslator.FromOle(&HC000), Cell(f, ymd(2)).BackColor)
+        Assert.AreEqual(Color.FromArgb(224, 224, 224), Cell(f, ymd(3), 1).BackColor)
+        Assert.AreEqual(Color.Empty, Cell(f, ymd(3)).BackColor)
+        Assert.AreEqual("02(박의사) : 재진", Cell(f, ymd(4)).Note)
+        Assert.AreEqual(Drawing.ColorTranslator.FromOle(&HB8FADE), Cell(f, ymd(5)).BackColor)
+
+        Assert.AreEqual("초재진구분 : 심야초진", Tip(f, Day(f, ymd(1))))
+        Assert.AreEqual($"-------------{vbCrLf}I : 주사{vbCrLf}P : 물리치료{vbCrLf}-------------", Tip(f, Day(f, ymd(1)), 1))
+        Assert.AreEqual($"타과진료기록{vbCrLf}02(박의사) : 재진", Tip(f, Day(f, ymd(4))))
+        Assert.IsNull(Tip(f, Day(f, ymd(3))))
+    End Sub
 End Class
