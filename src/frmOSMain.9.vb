@@ -31,6 +31,7 @@ Partial Public Class frmOSMain
         ' strVal holds the chart number in characters 1-8, the two-character type code in 9-10,
         ' and the patient name from 11 on. An empty strVal means no patient was picked.
         If strVal <> "" Then
+            RtxtClear()
             txt_Chart.Text = Strings.Left(strVal, 8)
             selChart = txt_Chart.Text '선택된것
             Yoyang = Mid(strVal, 9, 2)
