@@ -283,6 +283,7 @@ Partial Public Class frmOSMain
 
         calClear()
         Schedule = NextDt
+        Outdg()
 
 
         If Trim(txt_Chart.Text) <> "" Then

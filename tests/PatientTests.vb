@@ -195,9 +195,12 @@ Public Class PatientTests
         Station.Invoke(f, "dtiYmd_ButtonCustomClick", f.DateInput, EventArgs.Empty)
         Assert.AreEqual(Date.Today.AddMonths(1), f.DateInput.Value.Date)
         Assert.AreEqual(Color.Empty, Cell(f, Date.Today.AddMonths(1).ToString("yyyyMMdd")).BackColor)
+        Assert.AreEqual(0, f.sprOutdg0.Sheets(0).RowCount)
         Station.Invoke(f, "dtiYmd_ButtonCustom2Click", f.DateInput, EventArgs.Empty)
         Assert.AreEqual(Date.Today, f.DateInput.Value.Date)
         Assert.AreEqual(Drawing.ColorTranslator.FromOle(&HC0C0FF), Cell(f, Station.Today).BackColor)
+        Assert.AreEqual("00000123", f.txt_Chart.Text)
+        Assert.AreEqual(1, f.sprOutdg0.Sheets(0).RowCount)
 
         Dim rc = Day(f, other.ToString("yyyyMMdd"))
         f.CalendarSpread.Sheets(0).SetActiveCell(rc(0), rc(1) - 1)
