@@ -7,11 +7,6 @@ Imports FarPoint.Win.Spread
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class PatientTests
 
-    <SetUp>
-    Public Sub KoreanDates()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
-    End Sub
-
     Private Shared Sub Visit(chart As String, dd As String, Optional chojae As String = "2", Optional jinchal As String = "01", Optional weibgu As String = "2", Optional yuhyung As String = "04", Optional caltext As String = "")
         Station.Exec($"INSERT INTO jinryo01.jr{Station.Month} SET jr_saup = '01', jr_weibgu = '{weibgu}', jr_ymd = '{Station.Month}{dd}', jr_dd = '{dd}', jr_chart = '{chart}', jr_suname = '홍길동', jr_sex = 'M', jr_age = '041', jr_yuhyung = '{yuhyung}', jr_jinchal = '{jinchal}', jr_chojae = '{chojae}', jr_caltext = '{caltext}'")
     End Sub
