@@ -202,10 +202,14 @@ Public Class ToolsTests
     End Sub
 
     <Test>
-    Public Sub Job22_VitalSignItemSetup_OpensForTheOutpatientCodes()
+    Public Sub Job22_VitalSignItemSetup_OpensForTheWardOfTheCodes()
         Dim f = Station.Open()
         Click(f, "LabelX10_DoubleClick", f.LabelX10)
         Assert.AreEqual("22", Application.OpenForms("CspKicho").Tag)
+        Application.OpenForms("CspKicho").Close()
+        f.frmNursecode.chk_Out.Checked = False
+        Click(f, "LabelX10_DoubleClick", f.LabelX10)
+        Assert.AreEqual("07", Application.OpenForms("CspKicho").Tag)
     End Sub
 
     <Test>

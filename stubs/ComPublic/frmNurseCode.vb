@@ -11,8 +11,16 @@ Namespace ComPublic
         ' Checked: the code goes to 간호문제, else to 간호활동.
         Public ReadOnly chk_NuresPro As New CheckBox With {.Text = "간호문제", .Dock = DockStyle.Top, .Height = 22}
         Public ReadOnly pnlButtons As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True}
-        ' True for the outpatient codes (kind 0 or LoadOutpatientNurse), False for the ward's.
+        ' Checked for the outpatient codes (kind 0 or LoadOutpatientNurse), else the ward's.
+        Public ReadOnly chk_Out As New CheckBox With {.Text = "외래", .Dock = DockStyle.Top, .Height = 22}
         Public Property OutChecked As Boolean
+            Get
+                Return chk_Out.Checked
+            End Get
+            Set(value As Boolean)
+                chk_Out.Checked = value
+            End Set
+        End Property
         Private ReadOnly lblCount As New Label With {.Dock = DockStyle.Fill}
 
         Public Sub New(kind As Integer, flag As Boolean)
@@ -21,6 +29,7 @@ Namespace ComPublic
             pnlCode.Controls.Add(lblCount)
             Controls.Add(pnlButtons)
             Controls.Add(chk_NuresPro)
+            Controls.Add(chk_Out)
             Controls.Add(pnlCode)
         End Sub
 
