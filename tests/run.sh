@@ -10,7 +10,7 @@ export MONO_IOMAP=all
 rm -f tests/bin/TestResult.xml
 xvfb-run -a -s "-screen 0 1600x1000x24" mono "$pkgs/nunit.consolerunner/3.16.3/tools/nunit3-console.exe" \
   tests/bin/Debug/net48/fentaDex.Tests.dll --result=tests/bin/TestResult.xml --noheader "$@" || true
-passed=$(grep -o '<test-run [^>]*' tests/bin/TestResult.xml | grep -o ' passed="[0-9]*"' | grep -o '[0-9]*')
-failed=$(grep -o '<test-run [^>]*' tests/bin/TestResult.xml | grep -o ' failed="[0-9]*"' | grep -o '[0-9]*')
+passed=$(grep -o '<test-run [^>]*' tests/bin/TestResult.xml | grep -o ' passed="[0-9]*"' | grep -o '[0-9]*' || true)
+failed=$(grep -o '<test-run [^>]*' tests/bin/TestResult.xml | grep -o ' failed="[0-9]*"' | grep -o '[0-9]*' || true)
 echo "${passed:-0} passed, ${failed:-1} failed"
 [ "${failed:-1}" = 0 ]
