@@ -388,6 +388,7 @@ WHERE (doctor_jungji = '' OR (doctor_jungji <> '' AND doctor_jungji >= '{nDT}'))
 
         Dim outdgcontrol As New OutDgController(Me, kindDg)
         outdgcontrol.SetSpreadDisplay()
+        SearchEvent(0, Me(kindDg))
 
         sepKwa()
 

@@ -204,7 +204,7 @@ Public Class NoteVitalFilterTests
         Assert.AreEqual("1", Station.Scalar($"SELECT jr_chktime FROM jinryo01.jr{Station.Month} WHERE jr_chart = '00000009'"))
     End Sub
 
-    ' Job 15: the value list of a column filters by typed text; Enter goes to the first visible row; the top header sorts.
+    ' Job 15: the value list of a column filters by typed text and keeps filtering after the timer's reload; Enter goes to the first visible row; the top header sorts.
     <Test>
     Public Sub HeaderFilter_ValueListTypingEnterAndSort()
         Dim f = OpenWithPatient(Sub() Station.Waiting("00000003", "이몽룡", time:="100000"), pickIt:=False)
@@ -215,17 +215,20 @@ Public Class NoteVitalFilterTests
         CollectionAssert.AreEqual({"", "성춘향", "이몽룡", "홍길동"}, f.cmbSearch.Items.Cast(Of Object)().Select(Function(x) x.ToString()))
         f.cmbSearch.Text = "춘향"
         Assert.AreEqual("성춘향", Visible(sv, "수진자명"))
+        Station.Waiting("00000004", "김춘향", time:="110000")
+        Station.Invoke(f, "Timer1_Tick", f.Timer1, EventArgs.Empty)
+        Assert.AreEqual("성춘향,김춘향", Visible(sv, "수진자명"))
         Station.Invoke(f, "cmbSearch_KeyDown", f.cmbSearch, New KeyEventArgs(Keys.Enter))
         Assert.AreEqual(RowOf(sv, "00000002"), sv.ActiveRowIndex)
         HeaderClick(f, f.sprOutdg0, "sprOutdg0_CellClick", 1, name)
         Assert.AreEqual("춘향", f.cmbSearch.Text)
         f.cmbSearch.Text = ""
-        Assert.AreEqual("00000001,00000002,00000003", Visible(sv, "차트번호"))
+        Assert.AreEqual("00000001,00000002,00000003,00000004", Visible(sv, "차트번호"))
 
         HeaderClick(f, f.sprOutdg0, "HandleSpread0CellClick", 0, name)
-        Assert.AreEqual("성춘향,이몽룡,홍길동", Visible(sv, "수진자명"))
+        Assert.AreEqual("김춘향,성춘향,이몽룡,홍길동", Visible(sv, "수진자명"))
         HeaderClick(f, f.sprOutdg0, "HandleSpread0CellClick", 0, name)
-        Assert.AreEqual("홍길동,이몽룡,성춘향", Visible(sv, "수진자명"))
+        Assert.AreEqual("홍길동,이몽룡,성춘향,김춘향", Visible(sv, "수진자명"))
     End Sub
 
     ' Job 15 rules: the 보 header cycles ▣ / □ / blank, keeps a text filter of another column, and the top row does not cycle.
