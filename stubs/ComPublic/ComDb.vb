@@ -1,5 +1,4 @@
-' Stand-in helper of ComPublic: parameterised reads and writes on the suite's shared connection, and a read-only list.
-Imports MySql.Data.MySqlClient
+' Stand-in helper of ComPublic: parameterised reads and writes on the suite's shared connection (through cspCommon's), and a read-only list.
 Imports cspModCommon
 
 Namespace ComPublic
@@ -8,35 +7,11 @@ Namespace ComPublic
 
         ' Values go in as @p0, @p1, ...; tables are named with their database (see T).
         Function Q(sql As String, ParamArray v() As Object) As DataTable
-            Dim dt As New DataTable
-            Try
-                Using cmd = Command(sql, v), da As New MySqlDataAdapter(cmd)
-                    da.Fill(dt)
-                End Using
-            Catch ex As Exception
-                ErrLog2("ComPublic " & ex.Message & vbLf & sql, False)
-            End Try
-            Return dt
+            Return ParamSelect(myCon, sql, Nothing, v)
         End Function
 
         Function X(sql As String, ParamArray v() As Object) As Integer
-            Try
-                Using cmd = Command(sql, v)
-                    Return cmd.ExecuteNonQuery()
-                End Using
-            Catch ex As Exception
-                ErrLog2("ComPublic " & ex.Message & vbLf & sql, False)
-                Return -1
-            End Try
-        End Function
-
-        Private Function Command(sql As String, v() As Object) As MySqlCommand
-            If myCon.State <> ConnectionState.Open Then myCon.Open()
-            Dim cmd As New MySqlCommand(sql, myCon)
-            For i = 0 To v.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, If(v(i), ""))
-            Next
-            Return cmd
+            Return ParamExecute(myCon, sql, Nothing, v)
         End Function
 
         ' `db`.`table`; both names come from the settings or the code, never from the user.

@@ -37,28 +37,11 @@ Namespace cspModCommon
         End Sub
 
         Public Function My_SELECT(con As MySqlConnection, sql As String, Optional db As String = Nothing) As DataTable
-            Dim dt As New DataTable
-            Try
-                UseDb(con, db)
-                Using da As New MySqlDataAdapter(sql, con)
-                    da.Fill(dt)
-                End Using
-            Catch ex As Exception
-                ErrLog2("My_SELECT [" & db & "] " & ex.Message & vbLf & sql, False)
-            End Try
-            Return dt
+            Return ParamSelect(con, sql, db)
         End Function
 
         Public Function My_EXECUTE(con As MySqlConnection, sql As String, Optional db As String = Nothing) As Integer
-            Try
-                UseDb(con, db)
-                Using cmd As New MySqlCommand(sql, con)
-                    Return cmd.ExecuteNonQuery()
-                End Using
-            Catch ex As Exception
-                ErrLog2("My_EXECUTE [" & db & "] " & ex.Message & vbLf & sql, False)
-                Return -1
-            End Try
+            Return ParamExecute(con, sql, db)
         End Function
 
         Public Function DpQuery(Of T)(con As MySqlConnection, sql As String, Optional param As Object = Nothing, Optional db As String = Nothing) As IEnumerable(Of T)
@@ -80,25 +63,42 @@ Namespace cspModCommon
 
         Public Function TableExist(con As MySqlConnection, x As String, db As String, table As String, Optional flag As Boolean = False) As Boolean
             If String.IsNullOrEmpty(db) OrElse String.IsNullOrEmpty(table) Then Return False
-            Dim dt = ParamSelect(con, "SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = @0 AND table_name = @1", Nothing, db, table)
+            Dim dt = ParamSelect(con, "SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = @p0 AND table_name = @p1", Nothing, db, table)
             Return dt.Rows.Count > 0 AndAlso CInt(dt.Rows(0)(0)) > 0
         End Function
 
-        ' A select whose parameters @0, @1 ... take the values.
+        ' A select whose parameters @p0, @p1 ... take the values (Nothing as "").
         Friend Function ParamSelect(con As MySqlConnection, sql As String, db As String, ParamArray values() As Object) As DataTable
             Dim dt As New DataTable
             Try
-                UseDb(con, db)
-                Using cmd As New MySqlCommand(sql, con), da As New MySqlDataAdapter(cmd)
-                    For i = 0 To values.Length - 1
-                        cmd.Parameters.AddWithValue("@" & i, values(i))
-                    Next
+                Using cmd = Command(con, sql, db, values), da As New MySqlDataAdapter(cmd)
                     da.Fill(dt)
                 End Using
             Catch ex As Exception
-                ErrLog2("ParamSelect [" & db & "] " & ex.Message & vbLf & sql, False)
+                ErrLog2("SELECT [" & db & "] " & ex.Message & vbLf & sql, False)
             End Try
             Return dt
+        End Function
+
+        ' The same for a write; the count of rows changed, -1 on an error.
+        Friend Function ParamExecute(con As MySqlConnection, sql As String, db As String, ParamArray values() As Object) As Integer
+            Try
+                Using cmd = Command(con, sql, db, values)
+                    Return cmd.ExecuteNonQuery()
+                End Using
+            Catch ex As Exception
+                ErrLog2("EXECUTE [" & db & "] " & ex.Message & vbLf & sql, False)
+                Return -1
+            End Try
+        End Function
+
+        Private Function Command(con As MySqlConnection, sql As String, db As String, values() As Object) As MySqlCommand
+            UseDb(con, db)
+            Dim cmd As New MySqlCommand(sql, con)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, If(values(i), ""))
+            Next
+            Return cmd
         End Function
 
         ' template "jinryo"/"hjinryo" gives a month table jrYYYYMM; "" the table of that name (digits dropped: sn2024 -> sn).
@@ -249,24 +249,13 @@ Namespace cspModCommon
 
         ' Writes a login row for the user and program and returns its key.
         Public Function LoginLogInsert(user As cspVarSetup.clsVarSetup.userRecord, program As String) As Integer
-            Try
-                UseDb(myCon, WSREC.DBDir)
-                Using cmd As New MySqlCommand("INSERT INTO loginlog (log_id, log_program, log_com, log_in) VALUES (@id, @pg, @com, @t)", myCon)
-                    cmd.Parameters.AddWithValue("@id", If(user.ID, ""))
-                    cmd.Parameters.AddWithValue("@pg", If(program, ""))
-                    cmd.Parameters.AddWithValue("@com", Environment.MachineName)
-                    cmd.Parameters.AddWithValue("@t", Now.ToString("yyyyMMddHHmmss"))
-                    cmd.ExecuteNonQuery()
-                    Return CInt(cmd.LastInsertedId)
-                End Using
-            Catch ex As Exception
-                ErrLog2("LoginLogInsert: " & ex.Message, False)
-                Return 0
-            End Try
+            If ParamExecute(myCon, "INSERT INTO loginlog (log_id, log_program, log_com, log_in) VALUES (@p0, @p1, @p2, @p3)", WSREC.DBDir,
+                            user.ID, program, Environment.MachineName, Now.ToString("yyyyMMddHHmmss")) < 1 Then Return 0
+            Return CInt(ParamSelect(myCon, "SELECT LAST_INSERT_ID()", Nothing).Rows(0)(0))
         End Function
 
         Public Sub LoginLogInsert_Out(key As Integer)
-            ParamSelect(myCon, "UPDATE loginlog SET log_out = @0 WHERE log_auto = @1", WSREC.DBDir, Now.ToString("yyyyMMddHHmmss"), key)
+            ParamExecute(myCon, "UPDATE loginlog SET log_out = @p0 WHERE log_auto = @p1", WSREC.DBDir, Now.ToString("yyyyMMddHHmmss"), key)
         End Sub
 
         ' Errors go to standard error and the trace listeners; no window.
@@ -352,7 +341,7 @@ Namespace cspModCommon
         ' The user's electronic-signature settings from the users table.
         Public Shared Function Check(user As cspVarSetup.clsVarSetup.userRecord, program As String) As SignInfo
             Dim s As New SignInfo With {.EMRSignFile = "", .EMRSignAuto = ""}
-            Dim dt = ParamSelect(myCon, "SELECT user_emrsign, user_emrsignfile, user_emrsignauto FROM users WHERE user_id = @0", WSREC.DBDir, If(user.ID, ""))
+            Dim dt = ParamSelect(myCon, "SELECT user_emrsign, user_emrsignfile, user_emrsignauto FROM users WHERE user_id = @p0", WSREC.DBDir, If(user.ID, ""))
             If dt.Rows.Count > 0 Then
                 s.EMRSIGN = CInt(myVal(dt.Rows(0)("user_emrsign")))
                 s.EMRSignFile = dt.Rows(0)("user_emrsignfile") & ""
