@@ -26,9 +26,7 @@ Public Class NoteVitalFilterTests
     End Function
 
     Private Shared Sub Pick(f As fentaDex.frmOSMain, chart As String)
-        Dim row = RowOf(f.sprOutdg0.ActiveSheet, chart)
-        f.sprOutdg0.ActiveSheet.SetActiveCell(row, 3)
-        Station.Invoke(f, "sprOutdg0_CellDoubleClick_1", f.sprOutdg0, New CellClickEventArgs(row, 3, MouseButtons.Left))
+        Station.Pick(f, RowOf(f.sprOutdg0.ActiveSheet, chart))
         Station.Messages.Clear()
     End Sub
 

@@ -30,8 +30,7 @@ Public Class PatientTests
                              End Sub)
         Dim sv = f.sprOutdg0.Sheets(0)
         Assert.AreEqual(1, sv.RowCount)
-        sv.SetActiveCell(0, 3)
-        Station.Invoke(f, "sprOutdg0_CellDoubleClick_1", f.sprOutdg0, New CellClickEventArgs(0, 3, MouseButtons.Left))
+        Station.Pick(f)
         Assert.AreEqual("00000123", f.txt_Chart.Text)
         Assert.AreEqual("홍길동", f.txt_Suname.Text)
         Assert.AreEqual("M/41", f.txtSexAge.Text)
@@ -233,7 +232,7 @@ Public Class PatientTests
                                  Visit("00000123", ymd(4).Substring(6), "2", jinchal:="02")
                                  Visit("00000123", ymd(5).Substring(6), "2", yuhyung:="05")
                              End Sub)
-        Station.Invoke(f, "sprOutdg0_CellDoubleClick_1", f.sprOutdg0, New CellClickEventArgs(0, 3, MouseButtons.Left))
+        Station.Pick(f)
 
         Assert.AreEqual(Color.Red, Cell(f, sunday.ToString("yyyyMMdd")).ForeColor)
         Assert.AreEqual(Color.Blue, Cell(f, saturday.ToString("yyyyMMdd")).ForeColor)

@@ -90,6 +90,14 @@ Public Module Station
         Return m.Invoke(target, args)
     End Function
 
+    ''' <summary>
+    ''' Double-clicks a waiting-list row, as the nurse chooses a patient.
+    ''' </summary>
+    Public Sub Pick(f As fentaDex.frmOSMain, Optional row As Integer = 0)
+        f.sprOutdg0.ActiveSheet.SetActiveCell(row, 3)
+        Invoke(f, "sprOutdg0_CellDoubleClick_1", f.sprOutdg0, New FarPoint.Win.Spread.CellClickEventArgs(row, 3, MouseButtons.Left))
+    End Sub
+
     Public Sub Doctor(code As String, name As String, Optional saup As String = "01", Optional kwamok As String = "01")
         Exec($"INSERT INTO cs2002.doctor (doctor_code, doctor_myung, doctor_saup, doctor_kwamok, doctor_ymd) VALUES ('{code}', '{name}', '{saup}', '{kwamok}', '20200101')")
     End Sub

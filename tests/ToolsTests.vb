@@ -16,12 +16,6 @@ Public Class ToolsTests
         Station.Waiting("00000001", "홍길동")
     End Sub
 
-    ' Double-clicks a waiting-list row, as the nurse chooses a patient.
-    Private Shared Sub Pick(f As fentaDex.frmOSMain, Optional row As Integer = 0)
-        f.sprOutdg0.ActiveSheet.SetActiveCell(row, 2)
-        Station.Invoke(f, "sprOutdg0_CellDoubleClick_1", f.sprOutdg0, New CellClickEventArgs(row, 2, MouseButtons.Left))
-    End Sub
-
     Private Shared Sub Click(f As fentaDex.frmOSMain, handler As String, sender As Object)
         Station.Invoke(f, handler, sender, EventArgs.Empty)
         Application.DoEvents()
