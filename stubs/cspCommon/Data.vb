@@ -30,13 +30,15 @@ Namespace cspModCommon
             Next
         End Sub
 
+        ' A quoted, escaped value, for SQL text that is handed back to the caller (GetWhereSql_InDoctor).
         Friend Function Q(value As String) As String
             Return "'" & MySqlHelper.EscapeString(value) & "'"
         End Function
 
-        Friend Function SelectList(Of T As Structure)(fields As String, from As String, where As String, Optional db As String = Nothing) As List(Of T)
+        ' values fill the @p0, @p1 ... of where (see JdData.KeyWhere).
+        Friend Function SelectList(Of T As Structure)(fields As String, from As String, where As String, Optional db As String = Nothing, Optional values As List(Of Object) = Nothing) As List(Of T)
             Dim sql = "SELECT " & fields & " FROM " & from & " WHERE 1 = 1 " & where
-            Return FillList(Of T)(My_SELECT(myCon, sql, If(db, WSREC.DBDir)))
+            Return FillList(Of T)(ParamSelect(myCon, sql, If(db, WSREC.DBDir), If(values, New List(Of Object)).ToArray()))
         End Function
     End Module
 
@@ -112,20 +114,24 @@ Namespace cspModCommon
 
     Public Class JdData
         Public Shared Function GetList(fields As String, saup As String, ymd As String, chart As String, yuhyung As String, jinchal As String, where As String) As List(Of JdModel)
-            Return SelectList(Of JdModel)(fields, "jd", KeyWhere("jd", saup, ymd, chart, yuhyung, jinchal) & where)
+            Dim v As New List(Of Object)
+            Return SelectList(Of JdModel)(fields, "jd", KeyWhere("jd", saup, ymd, chart, yuhyung, jinchal, v) & where, Nothing, v)
         End Function
 
         Public Shared Function Update(saup As String, ymd As String, chart As String, yuhyung As String, jinchal As String, setSql As String, where As String) As Integer
-            Return My_EXECUTE(myCon, "UPDATE jd SET " & setSql & " WHERE 1 = 1 " & KeyWhere("jd", saup, ymd, chart, yuhyung, jinchal) & where, WSREC.DBDir)
+            Dim v As New List(Of Object)
+            Return ParamExecute(myCon, "UPDATE jd SET " & setSql & " WHERE 1 = 1 " & KeyWhere("jd", saup, ymd, chart, yuhyung, jinchal, v) & where, WSREC.DBDir, v.ToArray())
         End Function
 
-        ' The conditions on the key columns that are given (Nothing or "" = any).
-        Friend Shared Function KeyWhere(prefix As String, saup As String, ymd As String, chart As String, yuhyung As String, jinchal As String) As String
+        ' The conditions on the key columns that are given (Nothing or "" = any); their values are added to params as @p0, @p1 ...
+        Friend Shared Function KeyWhere(prefix As String, saup As String, ymd As String, chart As String, yuhyung As String, jinchal As String, params As List(Of Object)) As String
             Dim w = ""
             Dim names = {"saup", "ymd", "chart", "yuhyung", "jinchal"}
             Dim values = {saup, ymd, chart, yuhyung, jinchal}
             For i = 0 To 4
-                If Not String.IsNullOrEmpty(values(i)) Then w &= " AND " & prefix & "_" & names(i) & " = " & Q(values(i))
+                If String.IsNullOrEmpty(values(i)) Then Continue For
+                w &= " AND " & prefix & "_" & names(i) & " = @p" & params.Count
+                params.Add(values(i))
             Next
             Return w & " "
         End Function
@@ -139,7 +145,8 @@ Namespace cspModCommon
         End Function
 
         Public Shared Function Update(db As String, table As String, saup As String, ymd As String, chart As String, yuhyung As String, jinchal As String, setSql As String, where As String) As Integer
-            Return My_EXECUTE(myCon, "UPDATE `" & table & "` SET " & setSql & " WHERE 1 = 1 " & JdData.KeyWhere("jr", saup, ymd, chart, yuhyung, jinchal) & where, db)
+            Dim v As New List(Of Object)
+            Return ParamExecute(myCon, "UPDATE `" & table & "` SET " & setSql & " WHERE 1 = 1 " & JdData.KeyWhere("jr", saup, ymd, chart, yuhyung, jinchal, v) & where, db, v.ToArray())
         End Function
     End Class
 
