@@ -462,17 +462,23 @@ Partial Public Class frmOSMain
                 End If
             End If
         Next
-        ' Tab 0 saves to byungsil_PrintGubun and every other tab saves to byungsil_PrintGubun2.
+        ' Tab 0 saves to byungsil_PrintGubun, tab 1 to byungsil_PrintGubun2 and the Consult tab to
+        ' byungsil_PrintGubun3, the sets ByungsilPrintGubunSet reads back.
         ' The collection is replaced, not appended to, and Save persists it for the next login.
         If dgTabControl.SelectedTabIndex = 0 Then
             My.Settings.byungsil_PrintGubun = New Specialized.StringCollection()
             For i As Integer = 0 To chks.Count - 1
                 My.Settings.byungsil_PrintGubun.Add(chks(i))
             Next
-        Else
+        ElseIf dgTabControl.SelectedTabIndex = 1 Then
             My.Settings.byungsil_PrintGubun2 = New Specialized.StringCollection()
             For i As Integer = 0 To chks.Count - 1
                 My.Settings.byungsil_PrintGubun2.Add(chks(i))
+            Next
+        Else
+            My.Settings.byungsil_PrintGubun3 = New Specialized.StringCollection()
+            For i As Integer = 0 To chks.Count - 1
+                My.Settings.byungsil_PrintGubun3.Add(chks(i))
             Next
 
         End If
@@ -656,7 +662,7 @@ Partial Public Class frmOSMain
                 chkPG_chkAll.Checked = True
                 Exit Sub
             End If
-            sv = sprOutdg1.Sheets(0)
+            sv = sprConsult.Sheets(0)
 
             For Each cnt As Control In flpnlPrintGu.Controls
                 If TypeOf cnt Is DevComponents.DotNetBar.Controls.CheckBoxX Then

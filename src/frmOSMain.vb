@@ -65,7 +65,8 @@ Partial Public Class frmOSMain
 
     Private Sub com_FontSize_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles com_FontSize.SelectedIndexChanged
         If Not com_FontSize Is Nothing Then
-            If Not com_FontSize.SelectedItem Is Nothing Then
+            ' A selection over several fonts has no SelectionFont and keeps its fonts.
+            If Not com_FontSize.SelectedItem Is Nothing AndAlso rtfText.SelectionFont IsNot Nothing Then
                 Dim s_Font As New Font(rtfText.SelectionFont.FontFamily, Integer.Parse(com_FontSize.SelectedItem.ToString))
                 rtfText.SelectionFont = s_Font
             End If
@@ -74,6 +75,7 @@ Partial Public Class frmOSMain
     End Sub
 
     Private Sub btn_FontBold_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_FontBold.Click
+        If rtfText.SelectionFont Is Nothing Then Exit Sub
         If rtfText.SelectionFont.Bold = True Then
             rtfText.SelectionFont = New Font(rtfText.SelectionFont, rtfText.SelectionFont.Style And Not (rtfText.SelectionFont.Style And FontStyle.Bold))
         Else
@@ -82,6 +84,7 @@ Partial Public Class frmOSMain
         rtb_C02.Refresh()
     End Sub
     Private Sub btn_FontItalic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_FontItalic.Click
+        If rtfText.SelectionFont Is Nothing Then Exit Sub
         If rtfText.SelectionFont.Italic = True Then
             rtfText.SelectionFont = New Font(rtfText.SelectionFont, rtfText.SelectionFont.Style And Not (rtfText.SelectionFont.Style And FontStyle.Italic))
         Else
@@ -91,6 +94,7 @@ Partial Public Class frmOSMain
     End Sub
 
     Private Sub btn_Underline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Underline.Click
+        If rtfText.SelectionFont Is Nothing Then Exit Sub
         If rtfText.SelectionFont.Underline = True Then
             rtfText.SelectionFont = New Font(rtfText.SelectionFont, rtfText.SelectionFont.Style And Not (rtfText.SelectionFont.Style And FontStyle.Underline))
         Else
@@ -100,6 +104,7 @@ Partial Public Class frmOSMain
     End Sub
 
     Private Sub btn_FontStrike_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_FontStrike.Click
+        If rtfText.SelectionFont Is Nothing Then Exit Sub
         If rtfText.SelectionFont.Strikeout = True Then
             rtfText.SelectionFont = New Font(rtfText.SelectionFont, rtfText.SelectionFont.Style And Not (rtfText.SelectionFont.Style And FontStyle.Strikeout))
         Else

@@ -89,6 +89,13 @@ Public Class PatientTests
         Station.Invoke(f, "btnSearchDg_Click", f.btnSearchDg, EventArgs.Empty)
         Assert.IsEmpty(Station.Messages)
         Assert.AreEqual("00000456", f.txt_Chart.Text)
+
+        ' On the finished list too, a patient of an unchecked room is not found.
+        Station.Exec($"INSERT INTO jinryo01.jr{Station.Month} SET jr_saup = '01', jr_ymd = '{Station.Today}', jr_chart = '00000789', jr_suname = '변학도', jr_yuhyung = '04', jr_jinchal = '02', jr_indate = '{Station.Today}101500'")
+        f.dgTabControl.SelectedTabIndex = 1
+        f.txtSearchDg.Text = "학도"
+        Station.Invoke(f, "btnSearchDg_Click", f.btnSearchDg, EventArgs.Empty)
+        Assert.AreEqual({"해당환자가 존재하지 않습니다!!!"}, Station.Messages)
     End Sub
 
     ''' <summary>

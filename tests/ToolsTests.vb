@@ -74,6 +74,18 @@ Public Class ToolsTests
         Assert.IsFalse(sv.Columns("검사실").Visible, "the saved visible columns are restored")
         Assert.IsTrue(sv.Columns("차트번호").Visible)
         Assert.IsFalse(DirectCast(f.flpnlPrintGu.Controls("검사실"), CheckBoxX).Checked)
+
+        ' The consult tab's boxes are saved apart from the finished list's and restored on that tab.
+        f.dgTabControl.SelectedTabIndex = 2
+        For Each pass In {1, 2}
+            WhenShown(Function(d) d.Text.StartsWith("열 설정"), Sub(d) d.AcceptButton.PerformClick())
+            Click(f, "열위치설정ToolStripMenuItem_Click", f.열위치설정ToolStripMenuItem)
+            If pass = 1 Then DirectCast(f.flpnlPrintGu.Controls("수술실"), CheckBoxX).Checked = False
+            If pass = 1 Then Click(f, "btnPGsave_Click", f.btnPGsave)
+        Next
+        Assert.IsFalse(DirectCast(f.flpnlPrintGu.Controls("수술실"), CheckBoxX).Checked)
+        Assert.IsFalse(f.sprConsult.Sheets(0).Columns("수술실").Visible)
+        Assert.IsTrue(f.sprOutdg1.Sheets(0).Columns("수술실").Visible)
     End Sub
 
     <Test>
