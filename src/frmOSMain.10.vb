@@ -80,13 +80,14 @@ Partial Public Class frmOSMain
         Public Sub New(sv As SheetView, ymd As String)
             _Sv = sv
             Me.ymd = ymd
-            ' Any failure while loading is swallowed. docList can then be Nothing, or dicJr can
-            ' lack a saup, and SetColumnHeader or SetData will throw later.
+            ' A failure while loading is logged and leaves no doctors, so sepKwa draws nothing
+            ' from a half-read list.
             Try
                 SetDocList()
                 SetJrDic()
             Catch ex As Exception
-
+                ErrLog2(ex.Message, True)
+                docList = New List(Of DoctorModel)
             End Try
         End Sub
 

@@ -265,7 +265,7 @@ Partial Public Class frmOSMain
             ChartRecord.Age = Trim(DtYuhyung.Rows(0)("jr_Age") & "")
             ChartRecord.Ymd = Trim(DtYuhyung.Rows(0)("jr_ymd") & "")
             ChartRecord.Username = mUsrR.ID
-            ChartRecord.jdConsult = Trim(DtYuhyung.Rows(0)("jd_consultation") & "")
+            ChartRecord.Consult = Trim(DtYuhyung.Rows(0)("jd_consultation") & "")
             ChartRecord.Status = Trim(DtYuhyung.Rows(0)("jd_status") & "")
             ChartRecord.FromJinchal = Trim(DtYuhyung.Rows(0)("jd_fromjinchal") & "")
             ChartRecord.jdRequest = Trim(DtYuhyung.Rows(0)("jd_request") & "")
@@ -291,7 +291,7 @@ Partial Public Class frmOSMain
                 ChartRecord.Jumin = DecryptValue(Trim(DtYuhyung.Rows(0)("wjjumin") & ""), "")
                 ChartRecord.Sex = Trim(DtYuhyung.Rows(0)("jd_sex") & "")
                 ChartRecord.Username = mUsrR.ID
-                ChartRecord.jdConsult = Trim(DtYuhyung.Rows(0)("jd_consultation") & "")
+                ChartRecord.Consult = Trim(DtYuhyung.Rows(0)("jd_consultation") & "")
                 ChartRecord.Status = Trim(DtYuhyung.Rows(0)("jd_status") & "")
                 ChartRecord.FromJinchal = Trim(DtYuhyung.Rows(0)("jd_fromjinchal") & "")
                 ChartRecord.jdRequest = Trim(DtYuhyung.Rows(0)("jd_request") & "")

@@ -241,7 +241,7 @@ Partial Public Class frmOSMain
                 Dim mm As Integer = (CW1 + CW2) * 7
                 Dim nn As Integer = WW - mm - 2
                 ' The change is applied only if the last column would still have positive width.
-                If (.Columns(.ColumnCount - 1).Width - nn) > 0 Then .Columns(.ColumnCount - 1).Width += nn
+                If (.Columns(.ColumnCount - 1).Width + nn) > 0 Then .Columns(.ColumnCount - 1).Width += nn
 
                 Dim hei As Integer = CalendarSpread.Height - CalendarSpread.GetColumnHeaderRectangle(0).Height
                 ' Rows get equal shares of the height below the header, and the rounding remainder
@@ -255,7 +255,7 @@ Partial Public Class frmOSMain
                 '//마지막 보더용 1
                 Dim usedHeight As Integer = hei1 * 6
                 Dim restHeight As Integer = hei - usedHeight - 2
-                If (.Rows(.RowCount - 1).Height - restHeight) > 0 Then .Rows(.RowCount - 1).Height += restHeight
+                If (.Rows(.RowCount - 1).Height + restHeight) > 0 Then .Rows(.RowCount - 1).Height += restHeight
             End With
             CalendarSpread.ResumeLayout()
         Catch ex As Exception
@@ -317,9 +317,9 @@ Partial Public Class frmOSMain
                 Dim strBirth = CType(table.Rows(0)("wj_birthday"), String)
                 Dim strAge As String = AgeCalculate(strToday, strBirth)
 
-                ' When the first three characters are above 100 they are shown as they are.
+                ' From 100 on, the first three characters are shown as they are.
                 ' Otherwise characters 2 to 3 are shown.
-                If Val(Strings.Left(strAge, 3)) > 100 Then
+                If Val(Strings.Left(strAge, 3)) >= 100 Then
                     txtSexAge.Text = Strings.Left(strAge, 3) & "/" & strSex
                 Else
                     txtSexAge.Text = Mid(strAge, 2, 2) & "/" & strSex

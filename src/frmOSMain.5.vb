@@ -87,7 +87,7 @@ Partial Public Class frmOSMain
                         ' Same department under another visit type. Its tag has no Chojae, so the
                         ' hover tip shows no visit-kind line.
                         .Cells(nRow, nCol).BackColor = System.Drawing.ColorTranslator.FromOle(&HB8FADE)   ' RGB(222,250,184)
-                        .Cells(nRow, nCol).Tag = New CalendarInfo With {
+                        .Cells(nRow, nCol - 1).Tag = New CalendarInfo With {
                             .Ymd = jrymd,
                             .Yuhyung = sYuhyung
                         }

@@ -51,11 +51,11 @@ Partial Public Class frmOSMain
             If Dt.Rows.Count Then
                 ChkSex = Dt.Rows(0)("wj_sex")
                 ChkBirthday = Dt.Rows(0)("wj_birthday")
-                ' Only the first three characters of the age string are used. Above 100 all three
+                ' Only the first three characters of the age string are used. From 100 on all three
                 ' are shown; otherwise the leading digit is dropped. For example, "045" shows
                 ' "45/" plus the sex and "102" shows "102/" plus the sex.
                 ChkDrName = AgeCalculate(TYmd, ChkBirthday)
-                If Val(Strings.Left(ChkDrName, 3)) > 100 Then
+                If Val(Strings.Left(ChkDrName, 3)) >= 100 Then
                     txtSexAge.Text = Strings.Left(ChkDrName, 3) & "/" & ChkSex
                 Else
                     txtSexAge.Text = Mid(ChkDrName, 2, 2) & "/" & ChkSex
