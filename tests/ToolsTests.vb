@@ -77,12 +77,14 @@ Public Class ToolsTests
 
         ' The consult tab's boxes are saved apart from the finished list's and restored on that tab.
         f.dgTabControl.SelectedTabIndex = 2
-        For Each pass In {1, 2}
-            WhenShown(Function(d) d.Text.StartsWith("열 설정"), Sub(d) d.AcceptButton.PerformClick())
-            Click(f, "열위치설정ToolStripMenuItem_Click", f.열위치설정ToolStripMenuItem)
-            If pass = 1 Then DirectCast(f.flpnlPrintGu.Controls("수술실"), CheckBoxX).Checked = False
-            If pass = 1 Then Click(f, "btnPGsave_Click", f.btnPGsave)
-        Next
+        Dim openEditor = Sub()
+                             WhenShown(Function(d) d.Text.StartsWith("열 설정"), Sub(d) d.AcceptButton.PerformClick())
+                             Click(f, "열위치설정ToolStripMenuItem_Click", f.열위치설정ToolStripMenuItem)
+                         End Sub
+        openEditor()
+        DirectCast(f.flpnlPrintGu.Controls("수술실"), CheckBoxX).Checked = False
+        Click(f, "btnPGsave_Click", f.btnPGsave)
+        openEditor()
         Assert.IsFalse(DirectCast(f.flpnlPrintGu.Controls("수술실"), CheckBoxX).Checked)
         Assert.IsFalse(f.sprConsult.Sheets(0).Columns("수술실").Visible)
         Assert.IsTrue(f.sprOutdg1.Sheets(0).Columns("수술실").Visible)
