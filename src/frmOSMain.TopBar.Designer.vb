@@ -817,12 +817,12 @@ Partial Class frmOSMain
         Me.btnTop_EMR뷰어.Size = New System.Drawing.Size(58, 30)
         Me.btnTop_EMR뷰어.SymbolColor = System.Drawing.Color.RoyalBlue
         Me.btnTop_EMR뷰어.SymbolSize = 13.0!
-        Me.InitializeComponentPart2()
-        Me.InitializeComponentPart3()
-        Me.InitializeComponentPart4()
-        Me.InitializeComponentPart5()
-        Me.InitializeComponentPart6()
-        Me.InitializeComponentPart7()
+        Me.InitializeNotePanel()
+        Me.InitializeCalendarPanel()
+        Me.InitializeVitalsAndCounts()
+        Me.InitializePatientLists()
+        Me.InitializeConsultAndNurse()
+        Me.InitializeFormsMenu()
     End Sub
 
 End Class

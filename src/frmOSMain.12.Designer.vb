@@ -1,4 +1,0 @@
-Partial Class frmOSMain
-    Inherits DevComponents.DotNetBar.OfficeForm
-
-End Class
