@@ -72,7 +72,7 @@ Partial Public Class frmOSMain
                     ' Only the first two characters of each item's value are stored as the room
                     ' code. The restore step compares against this same prefix.
                     com(n) = Strings.Left(chkjin.Properties.Items(ii).Value.ToString, 2)
-                    My.Settings.mycomset.Add(com(n).ToString)
+                    My.Settings.mycomset.Add(com(n))
                     n += 1
                 End If
             Next
@@ -84,7 +84,7 @@ Partial Public Class frmOSMain
             ReDim Preserve com(chkjin.Properties.Items.Count - 1)
             For ii = 0 To chkjin.Properties.Items.Count - 1
                 com(ii) = Strings.Left(chkjin.Properties.Items(ii).Value.ToString, 2)
-                My.Settings.mycomset.Add(com(ii).ToString)
+                My.Settings.mycomset.Add(com(ii))
             Next
 
             My.Settings.Save()
@@ -118,17 +118,16 @@ Partial Public Class frmOSMain
     End Sub
 
     ''' <summary>
-    ''' Despite the caller's variable name, this returns the shift taken from column 0's Tag, not
-    ''' the patient name. It also fills the chart, type, doctor, name, age, phone and birth fields
-    ''' from the active row.
+    ''' Returns the saup code kept in column 0's Tag. It also fills the chart, type, doctor, name,
+    ''' age, phone and birth fields from the active row.
     ''' </summary>
     Private Function sprCDclick(gubun As Integer, Anum As Integer)
-        Dim rChart As String = "", rSname As String = "", rNai As String = "", rDam As String = "", rYuhyung As String = "", RnShift As String = ""
+        Dim rChart As String = "", rSname As String = "", rNai As String = "", rDam As String = "", rYuhyung As String = "", rSaup As String = ""
         Dim rbsCode As String = "", rBirth As String = "", rHp As String = ""
         Dim spr As SheetView = sprOutdg(gubun)(Anum).Sheets(0)
 
         rbsCode = spr.Cells(spr.ActiveRowIndex, 0).Value
-        RnShift = CStr(spr.Cells(spr.ActiveRowIndex, 0).Tag)
+        rSaup = CStr(spr.Cells(spr.ActiveRowIndex, 0).Tag)
 
         rSname = CStr(spr.Cells(spr.ActiveRowIndex, spr.Columns("수진자명").Index).Value)
         rChart = CStr(spr.Cells(spr.ActiveRowIndex, spr.Columns("차트번호").Index).Value)
@@ -175,7 +174,7 @@ Partial Public Class frmOSMain
         chamgo(rChart)
 
         ' An empty or non-numeric Tag gives Val = 0, so WKSREC(0) decides the flag in that case.
-        If WKSREC(CInt(Val(RnShift))).kSetup11 = "Y" Then
+        If WKSREC(CInt(Val(rSaup))).kSetup11 = "Y" Then
             chamgoSjc(rChart, True)
         Else
             chamgoSjc(rChart, False)
@@ -184,7 +183,7 @@ Partial Public Class frmOSMain
 
         lblJinryo.Text = rbsCode
 
-        Return RnShift
+        Return rSaup
     End Function
     ''' <summary>
     ''' This always returns a one-element array, so the Anum passed to sprCDclick must be 0. Any
@@ -228,17 +227,16 @@ Partial Public Class frmOSMain
         TypeComboBox.SelectedValue = 0
         com_Jinchal.SelectedValue = 0
 
-        ' This holds the shift value returned by sprCDclick. JrSet receives it in its last
-        ' argument.
-        Dim rSname As String = CStr(sprCDclick(sheets, 0))
+        ' The row's saup code, which JrSet receives in its last argument.
+        Dim rSaup As String = CStr(sprCDclick(sheets, 0))
         Dim rChart As String = txt_Chart.Text
         Dim rYuhyung As String = Strings.Left(TypeComboBox.Text, 2)
-        Dim rToji As String = Strings.Left(CStr(com_Jinchal.SelectedItem), 2)
+        Dim rJinchal As String = Strings.Left(CStr(com_Jinchal.SelectedItem), 2)
         Dim rYmd As String = Format(DateInput.Value, "yyyyMMdd")
 
         ' JrSet and KcRead run before the nursing record setup, so the Gan values passed below are
         ' whatever those calls leave for this patient.
-        JrSet(rChart, rYuhyung, rToji, rYmd, DbName, rSname)
+        JrSet(rChart, rYuhyung, rJinchal, rYmd, DbName, rSaup)
         KcRead(rYmd, rChart)
 
 
@@ -316,8 +314,8 @@ Partial Public Class frmOSMain
 
                     Dim Searchstr As String = Trim(spr.ColumnHeader.Cells(1, e.Column).Text)
 
-                    For xxx As Integer = 0 To spr.RowCount - 1
-                        Dim value As String = Trim(CStr(spr.Cells(xxx, e.Column).Value))
+                    For rowIndex As Integer = 0 To spr.RowCount - 1
+                        Dim value As String = Trim(CStr(spr.Cells(rowIndex, e.Column).Value))
 
                         ' The drop-down width grows to fit the widest value, at 1.15 times the
                         ' measured text width plus 35, and it never goes below 60. For example,
@@ -386,8 +384,8 @@ Sele:
 
                     Dim Searchstr As String = Trim(spr.ColumnHeader.Cells(1, e.Column).Text)
 
-                    For xxx As Integer = 0 To spr.RowCount - 1
-                        Dim value As String = Trim(CStr(spr.Cells(xxx, e.Column).Value))
+                    For rowIndex As Integer = 0 To spr.RowCount - 1
+                        Dim value As String = Trim(CStr(spr.Cells(rowIndex, e.Column).Value))
                         Dim w As Integer = CInt(TextRenderer.MeasureText(value, cmbSearch1.Font).Width * 1.15 + 35)
 
                         If w > cmbSearch1.DropDownWidth Then
@@ -450,8 +448,8 @@ Sele:
 
                         Dim Searchstr As String = Trim(spr.ColumnHeader.Cells(1, e.Column).Text)
 
-                        For xxx As Integer = 0 To spr.RowCount - 1
-                            Dim value As String = Trim(CStr(spr.Cells(xxx, e.Column).Value))
+                        For rowIndex As Integer = 0 To spr.RowCount - 1
+                            Dim value As String = Trim(CStr(spr.Cells(rowIndex, e.Column).Value))
 
                             Dim w As Integer = CInt(TextRenderer.MeasureText(value, cmbSearch.Font).Width * 1.15 + 35)
 

@@ -134,11 +134,6 @@ Partial Public Class frmOSMain
     ''' rows.
     ''' </summary>
     Private Sub SetFixedFormData(Gubun As Integer)
-        Dim wTime As String
-        Dim wdate As String
-
-        wdate = Format(DateInput.Value, "yyyyMMdd")
-
         '화면에 그려져 있는 것들만 하자.
         Dim csList As List(Of ChartStruct) = GetDisplayChartStructList(spr(Gubun), Gubun)
 
@@ -148,15 +143,15 @@ Partial Public Class frmOSMain
         End If
 
         For Each cs As ChartStruct In csList
-            Dim serverCell As FarPoint.Win.Spread.Cell = spr(Gubun).Cells(cs.row, spr(Gubun).Columns("tags").Index)
+            Dim tagsCell As FarPoint.Win.Spread.Cell = spr(Gubun).Cells(cs.row, spr(Gubun).Columns("tags").Index)
 
             ' Rows whose tag is empty or holds something other than a ChartStruct are skipped. The
             ' flag is set on a local copy and written back into Tag, which is needed for the
             ' change to stick if ChartStruct is a value type.
-            If serverCell.Tag?.GetType = GetType(ChartStruct) Then
-                Dim _cs = CType(serverCell.Tag, ChartStruct)
+            If tagsCell.Tag?.GetType = GetType(ChartStruct) Then
+                Dim _cs = CType(tagsCell.Tag, ChartStruct)
                 _cs.isLoaded_FixedForm = True
-                serverCell.Tag = _cs
+                tagsCell.Tag = _cs
             End If
         Next
     End Sub
@@ -239,9 +234,6 @@ Partial Public Class frmOSMain
     End Sub
 
     Sub Main_Display()
-        Dim wdate As String
-        wdate = Format(DateInput.Value, "yyyyMMdd")
-
         ' The item order fixes the index, so SelectedIndex 1 selects Day.
         com_nShift.Items.Add("M Midnight")
         com_nShift.Items.Add("D Day")
@@ -282,14 +274,12 @@ Partial Public Class frmOSMain
             btnJRchange.Visible = False
         End If
         Call TitleSet()
-        Call AddComponentItemsJinchalChenge()
+        Call AddComponentItemsJinchalChange()
         Call Main_Display()
 
         frmCalendar.DBNAME = SetSaupRecord()(1).DBName
         frmCalendar.JRTABLE = JRTABLE
         Call ComBoxSet(Format(Schedule, "yyyyMMdd"))
-
-        Dim myname As String = Environment.MachineName
 
         If mysetdgChk Then
             chk_jrchkAll.Checked = False

@@ -58,9 +58,9 @@ Partial Public Class frmOSMain
         Dim SQL_Syntax As String
         Dim WHERE_Syntax As String
         Dim Chamgo As String = ""
-        Dim Chamgo2 As String = ""
+        Dim ChamgoRtf As String = ""
         Chamgo = GetStr(RTrim(rtb_C02.Text), 0)
-        Chamgo2 = SqlStr(rtb_C02.Rtf, 0)
+        ChamgoRtf = SqlStr(rtb_C02.Rtf, 0)
         SQL_Syntax = ""
         WHERE_Syntax = ""
         SQL_Syntax = SQL_Syntax & vbLf & "SELECT wj_chart"
@@ -72,7 +72,7 @@ Partial Public Class frmOSMain
             SQL_Syntax = ""
             SQL_Syntax = SQL_Syntax & vbLf & "UPDATE wj SET "
             SQL_Syntax = SQL_Syntax & vbLf & "      wj_chamgo = '" & Chamgo & "'"
-            SQL_Syntax = SQL_Syntax & vbLf & "    , wj_rtf = '" & Chamgo2 & "'"
+            SQL_Syntax = SQL_Syntax & vbLf & "    , wj_rtf = '" & ChamgoRtf & "'"
             WHERE_Syntax = vbLf & "WHERE wj_chart = '" & EscapeSqlValue(txt_Chart.Text) & "' "
             My_EXECUTE(myCon, (SQL_Syntax & WHERE_Syntax), WSREC.DBDir)
         End If
@@ -115,7 +115,7 @@ Partial Public Class frmOSMain
     End Function
 
 
-    Private Sub AddComponentItemsJinchalChenge()
+    Private Sub AddComponentItemsJinchalChange()
 
         Dim listJinchal = GetDoctorModels(False)
         For Each jinchal In listJinchal
@@ -127,15 +127,15 @@ Partial Public Class frmOSMain
 
 
     Private Sub chamgo(chart As String)
-        Dim DtYuhyung As DataTable = Nothing
+        Dim dt As DataTable = Nothing
         Dim SQL_Syntax As String
 
         SQL_Syntax = " Select wj_chamgo, wj_rtf FROM wj"
         SQL_Syntax = SQL_Syntax + " WHERE wj_chart = '" + EscapeSqlValue(chart) + "' "
-        DtYuhyung = My_SELECT(myCon, (SQL_Syntax), WSREC.DBDir)
+        dt = My_SELECT(myCon, (SQL_Syntax), WSREC.DBDir)
         ' If several rows match, the last one wins. The RTF, when present, replaces the plain text
         ' so that formatting is kept.
-        For Each dr As DataRow In DtYuhyung.Rows
+        For Each dr As DataRow In dt.Rows
             rtb_C02.Text = dr!wj_chamgo
             If Not IsDBNull(dr!wj_rtf) Then
                 rtb_C02.Rtf = dr!wj_rtf
@@ -211,8 +211,6 @@ Partial Public Class frmOSMain
 
     Public Sub WjSet(ByVal chart As String, ByVal yuhyung As String, ByVal jinchal As String, ByVal ymd As String, ByVal DbName As String, ByVal saup As String)
 
-        Dim yymm As String = Strings.Left(Replace(DateInput.Value, "-", ""), 6)
-
         WJ = Nothing
 
 
@@ -222,7 +220,7 @@ Partial Public Class frmOSMain
     Public Sub JrSet(ByVal chart As String, ByVal yuhyung As String, ByVal jinchal As String, ByVal ymd As String, ByVal DbName As String, ByVal saup As String)
         Dim SQL_Syntax As String
         Dim WHERE_Syntax As String
-        Dim DtYuhyung As DataTable = Nothing
+        Dim dt As DataTable = Nothing
         Dim yymm As String = Strings.Left(Replace(DateInput.Value, "-", ""), 6)
 
         ' Clears fields left from the previous patient so that nothing carries over into a visit
@@ -248,28 +246,28 @@ Partial Public Class frmOSMain
         End If
         WHERE_Syntax = WHERE_Syntax & " And jr_ymd = '" & EscapeSqlValue(ymd) & "' "
 
-        DtYuhyung = My_SELECT(myCon, (SQL_Syntax & WHERE_Syntax), (DbName & saup))
+        dt = My_SELECT(myCon, (SQL_Syntax & WHERE_Syntax), (DbName & saup))
 
-        If DtYuhyung.Rows.Count <> 0 Then
+        If dt.Rows.Count <> 0 Then
             ChartRecord.Weibgu = "2"
             ' The & "" turns a DBNull from the LEFT JOIN into an empty string before Trim, so jd
             ' fields are blank when no jd row matches.
-            ChartRecord.ChkTime = Trim(DtYuhyung.Rows(0)("jr_chktime") & "")
-            ChartRecord.Saup = Trim(DtYuhyung.Rows(0)("jr_saup") & "")
-            ChartRecord.Chart = Trim(DtYuhyung.Rows(0)("jr_chart") & "")
-            ChartRecord.Yuhyung = Trim(DtYuhyung.Rows(0)("jr_yuhyung") & "")
-            ChartRecord.Jinchal = Trim(DtYuhyung.Rows(0)("jr_jinchal") & "")
-            ChartRecord.Suname = Trim(DtYuhyung.Rows(0)("jr_suname") & "")
-            ChartRecord.Jumin = DecryptValue(Trim(DtYuhyung.Rows(0)("jr_jumin") & ""), "")
-            ChartRecord.Sex = Trim(DtYuhyung.Rows(0)("jr_sex") & "")
-            ChartRecord.Age = Trim(DtYuhyung.Rows(0)("jr_Age") & "")
-            ChartRecord.Ymd = Trim(DtYuhyung.Rows(0)("jr_ymd") & "")
+            ChartRecord.ChkTime = Trim(dt.Rows(0)("jr_chktime") & "")
+            ChartRecord.Saup = Trim(dt.Rows(0)("jr_saup") & "")
+            ChartRecord.Chart = Trim(dt.Rows(0)("jr_chart") & "")
+            ChartRecord.Yuhyung = Trim(dt.Rows(0)("jr_yuhyung") & "")
+            ChartRecord.Jinchal = Trim(dt.Rows(0)("jr_jinchal") & "")
+            ChartRecord.Suname = Trim(dt.Rows(0)("jr_suname") & "")
+            ChartRecord.Jumin = DecryptValue(Trim(dt.Rows(0)("jr_jumin") & ""), "")
+            ChartRecord.Sex = Trim(dt.Rows(0)("jr_sex") & "")
+            ChartRecord.Age = Trim(dt.Rows(0)("jr_Age") & "")
+            ChartRecord.Ymd = Trim(dt.Rows(0)("jr_ymd") & "")
             ChartRecord.Username = mUsrR.ID
-            ChartRecord.Consult = Trim(DtYuhyung.Rows(0)("jd_consultation") & "")
-            ChartRecord.Status = Trim(DtYuhyung.Rows(0)("jd_status") & "")
-            ChartRecord.FromJinchal = Trim(DtYuhyung.Rows(0)("jd_fromjinchal") & "")
-            ChartRecord.jdRequest = Trim(DtYuhyung.Rows(0)("jd_request") & "")
-            ChartRecord.jdConsult = Trim(DtYuhyung.Rows(0)("jd_consult") & "")
+            ChartRecord.Consult = Trim(dt.Rows(0)("jd_consultation") & "")
+            ChartRecord.Status = Trim(dt.Rows(0)("jd_status") & "")
+            ChartRecord.FromJinchal = Trim(dt.Rows(0)("jd_fromjinchal") & "")
+            ChartRecord.jdRequest = Trim(dt.Rows(0)("jd_request") & "")
+            ChartRecord.jdConsult = Trim(dt.Rows(0)("jd_consult") & "")
         Else
             ' If the day has no jr row, the visit is read from the reception row in jd joined to
             ' wj, and jd_boryu stands in for the check time.
@@ -279,36 +277,36 @@ Partial Public Class frmOSMain
 
             WHERE_Syntax = " WHERE jd_chart = wj_chart AND jd_chart = '" & EscapeSqlValue(chart) & "' AND jd_yuhyung = '" & EscapeSqlValue(yuhyung) & "' AND jd_jinchal = '" & EscapeSqlValue(jinchal) & "' AND jd_ymd = '" & EscapeSqlValue(ymd) & "' "
 
-            DtYuhyung = My_SELECT(myCon, (SQL_Syntax & WHERE_Syntax), WSREC.DBDir)
-            If DtYuhyung.Rows.Count <> 0 Then
+            dt = My_SELECT(myCon, (SQL_Syntax & WHERE_Syntax), WSREC.DBDir)
+            If dt.Rows.Count <> 0 Then
                 ChartRecord.Weibgu = "2"
-                ChartRecord.ChkTime = Trim(DtYuhyung.Rows(0)("jd_boryu") & "")
-                ChartRecord.Saup = Trim(DtYuhyung.Rows(0)("jd_saup") & "")
-                ChartRecord.Chart = Trim(DtYuhyung.Rows(0)("jd_chart") & "")
-                ChartRecord.Yuhyung = Trim(DtYuhyung.Rows(0)("jd_yuhyung") & "")
-                ChartRecord.Jinchal = Trim(DtYuhyung.Rows(0)("jd_jinchal") & "")
-                ChartRecord.Suname = Trim(DtYuhyung.Rows(0)("jd_suname") & "")
-                ChartRecord.Jumin = DecryptValue(Trim(DtYuhyung.Rows(0)("wjjumin") & ""), "")
-                ChartRecord.Sex = Trim(DtYuhyung.Rows(0)("jd_sex") & "")
+                ChartRecord.ChkTime = Trim(dt.Rows(0)("jd_boryu") & "")
+                ChartRecord.Saup = Trim(dt.Rows(0)("jd_saup") & "")
+                ChartRecord.Chart = Trim(dt.Rows(0)("jd_chart") & "")
+                ChartRecord.Yuhyung = Trim(dt.Rows(0)("jd_yuhyung") & "")
+                ChartRecord.Jinchal = Trim(dt.Rows(0)("jd_jinchal") & "")
+                ChartRecord.Suname = Trim(dt.Rows(0)("jd_suname") & "")
+                ChartRecord.Jumin = DecryptValue(Trim(dt.Rows(0)("wjjumin") & ""), "")
+                ChartRecord.Sex = Trim(dt.Rows(0)("jd_sex") & "")
                 ChartRecord.Username = mUsrR.ID
-                ChartRecord.Consult = Trim(DtYuhyung.Rows(0)("jd_consultation") & "")
-                ChartRecord.Status = Trim(DtYuhyung.Rows(0)("jd_status") & "")
-                ChartRecord.FromJinchal = Trim(DtYuhyung.Rows(0)("jd_fromjinchal") & "")
-                ChartRecord.jdRequest = Trim(DtYuhyung.Rows(0)("jd_request") & "")
-                ChartRecord.jdConsult = Trim(DtYuhyung.Rows(0)("jd_consult") & "")
+                ChartRecord.Consult = Trim(dt.Rows(0)("jd_consultation") & "")
+                ChartRecord.Status = Trim(dt.Rows(0)("jd_status") & "")
+                ChartRecord.FromJinchal = Trim(dt.Rows(0)("jd_fromjinchal") & "")
+                ChartRecord.jdRequest = Trim(dt.Rows(0)("jd_request") & "")
+                ChartRecord.jdConsult = Trim(dt.Rows(0)("jd_consult") & "")
 
                 ' jd_nai is a zero-padded age: "007" gives "7", "045" gives "45", and "102" gives
                 ' "102".
-                If Strings.Left(Trim(DtYuhyung.Rows(0)("jd_nai") & ""), 1) = "0" Then
-                    If Strings.Left(Trim(DtYuhyung.Rows(0)("jd_nai") & ""), 2) = "00" Then
-                        ChartRecord.Age = Mid(Trim(DtYuhyung.Rows(0)("jd_nai") & ""), 3, 1)
+                If Strings.Left(Trim(dt.Rows(0)("jd_nai") & ""), 1) = "0" Then
+                    If Strings.Left(Trim(dt.Rows(0)("jd_nai") & ""), 2) = "00" Then
+                        ChartRecord.Age = Mid(Trim(dt.Rows(0)("jd_nai") & ""), 3, 1)
                     Else
-                        ChartRecord.Age = Mid(Trim(DtYuhyung.Rows(0)("jd_nai") & ""), 2, 2)
+                        ChartRecord.Age = Mid(Trim(dt.Rows(0)("jd_nai") & ""), 2, 2)
                     End If
                 Else
-                    ChartRecord.Age = Strings.Left(Trim(DtYuhyung.Rows(0)("jd_nai") & ""), 3)
+                    ChartRecord.Age = Strings.Left(Trim(dt.Rows(0)("jd_nai") & ""), 3)
                 End If
-                ChartRecord.Ymd = Trim(DtYuhyung.Rows(0)("jd_ymd") & "")
+                ChartRecord.Ymd = Trim(dt.Rows(0)("jd_ymd") & "")
             Else
                 ' If no row is found in either place, only the key fields come from the arguments,
                 ' so the history and nurse panels can still open for this visit.
@@ -510,9 +508,9 @@ Partial Public Class frmOSMain
 
 
     ''' <summary>
-    ''' Despite its name, this runs when the popup closes, so the day is loaded after a pick.
+    ''' Runs when the popup closes, so the day is loaded after a pick.
     ''' </summary>
-    Private Sub dtiYmd_PopupOpen(sender As System.Object, e As System.EventArgs) Handles DateInput.PopupClose
+    Private Sub dtiYmd_PopupClose(sender As System.Object, e As System.EventArgs) Handles DateInput.PopupClose
         Call CallCalendarLoad()
     End Sub
 

@@ -215,7 +215,7 @@ Public Class PatientTests
         Assert.AreEqual(1, f.sprOutdg0.Sheets(0).RowCount)
 
         f.DateInput.Value = other
-        Station.Invoke(f, "dtiYmd_PopupOpen", f.DateInput, EventArgs.Empty)
+        Station.Invoke(f, "dtiYmd_PopupClose", f.DateInput, EventArgs.Empty)
         Assert.AreEqual(0, f.sprOutdg0.Sheets(0).RowCount)
         Assert.IsTrue(Cell(f, other.ToString("yyyyMMdd")).Font.Bold)
     End Sub
