@@ -19,17 +19,17 @@ Partial Public Class frmOSMain
         If ChartRecord.Chart <> "" Then
             CalSet(ChartRecord.Saup, ChartRecord.Weibgu, ChartRecord.Chart, ChartRecord.Yuhyung, ChartRecord.Jinchal)
         Else
-            Dim strChart As String = ""
+            Dim strJinchal As String = ""
 
-            Dim strTInfo As String = txt_Chart.Text
+            Dim strChart As String = txt_Chart.Text
             Dim strYuhyung As String = Strings.Left(CType(TypeComboBox.SelectedItem, String), 2)
-            Dim sql As String = String.Format(" SELECT wj_sex, wj_birthday, wj_jinchal FROM wj WHERE wj_chart = '{0}'", MySql.Data.MySqlClient.MySqlHelper.EscapeString(strTInfo))
+            Dim sql As String = String.Format(" SELECT wj_sex, wj_birthday, wj_jinchal FROM wj WHERE wj_chart = '{0}'", MySql.Data.MySqlClient.MySqlHelper.EscapeString(strChart))
             Dim table = My_SELECT(myCon, sql, WSREC.DBDir)
             If table.Rows.Count Then
-                strChart = CType(table.Rows(0)("wj_jinchal"), String) '//진찰유형
+                strJinchal = CType(table.Rows(0)("wj_jinchal"), String) '//진찰유형
 
                 For i As Integer = 0 To com_Jinchal.Items.Count - 1
-                    If strChart = Strings.Left(CType(com_Jinchal.Items(i), String), 2) Then
+                    If strJinchal = Strings.Left(CType(com_Jinchal.Items(i), String), 2) Then
                         com_Jinchal.SelectedItem = com_Jinchal.Items(i)
                     End If
                 Next
@@ -40,10 +40,10 @@ Partial Public Class frmOSMain
             '//위배구를 찾는다.
             Dim strYmd As String = Format(DateInput.Value, "yyyyMMdd")
             ' The result of JinchalSaupSeek goes where ChartRecord.Saup goes in the branch above.
-            Dim strAMPM As String = JinchalSaupSeek(strChart, strYmd, "")
+            Dim strSaup As String = JinchalSaupSeek(strJinchal, strYmd, "")
 
             '//달력을 Set한다.
-            CalSet(strAMPM, "2", strTInfo, strYuhyung, strChart)
+            CalSet(strSaup, "2", strChart, strYuhyung, strJinchal)
         End If
 
         '3. OutDg() 진료받지않은 내용을 나타낸다.
@@ -55,7 +55,7 @@ Partial Public Class frmOSMain
         Dim ColIdx As Integer
         Dim Sql As String = ""
         Dim holidayTable As DataTable = Nothing
-        Dim HolyDay As New List(Of Integer)
+        Dim holidays As New List(Of Integer)
         Dim todayStr As String = cspModCommon.modCommon.sFormat(Date.Now, "yyyyMMdd")
         Dim dayOfMonth As Integer
 
@@ -74,7 +74,7 @@ Partial Public Class frmOSMain
                     .Columns(i).Border = New ComplexBorder(New ComplexBorderSide(ComplexBorderSideStyle.None, Color.FromArgb(150, 150, 150)), New ComplexBorderSide(ComplexBorderSideStyle.None, Color.FromArgb(150, 150, 150)), New ComplexBorderSide(CType(6, ComplexBorderSideStyle), Color.FromArgb(150, 150, 150)), New ComplexBorderSide(CType(6, ComplexBorderSideStyle), Color.FromArgb(150, 150, 150)), New ComplexBorderSide(ComplexBorderSideStyle.None, Color.FromArgb(150, 150, 150)), False, False)
                 Next
             End If
-            ' Only the day part is read, so HolyDay holds bare day numbers (Val turns "05" into
+            ' Only the day part is read, so holidays holds bare day numbers (Val turns "05" into
             ' 5). Rows with gh_saup other than '00' are ignored.
             Sql = " SELECT MID(gh_ymd, 7, 2) AS dd FROM gh "
             Sql &= " WHERE gh_ymd LIKE '" & Format(DateYmd, "yyyyMM") & "%' "
@@ -82,7 +82,7 @@ Partial Public Class frmOSMain
             holidayTable = My_SELECT(myCon, Sql, WSREC.DBDir)
             If holidayTable.Rows.Count > 0 Then
                 For Each row As DataRow In holidayTable.Rows
-                    HolyDay.Add(Val(row(0)))
+                    holidays.Add(Val(row(0)))
                 Next
             End If
             holidayTable = Nothing
@@ -109,7 +109,7 @@ Partial Public Class frmOSMain
                     If DateYmd.Month = titleDay.Month Then
                         .Cells(RowIdx, ColIdx).Font = New Font("돋움", 10)
 
-                        If HolyDay.Contains(titleDay.Day) OrElse ColIdx = 1 Then
+                        If holidays.Contains(titleDay.Day) OrElse ColIdx = 1 Then
                             .Cells(RowIdx, ColIdx).ForeColor = Color.FromKnownColor(KnownColor.Red)
                         Else
                             If ColIdx = 13 Then
@@ -225,23 +225,23 @@ Partial Public Class frmOSMain
             With CalendarSpread.Sheets(0)
                 Dim WW As Integer = CalendarSpread.Width
                 ' Each day pair splits one seventh of the width 60/40. At a width of 705, CW1 =
-                ' 60, CW2 = 40 and mm = 700, so nn = 3 and the last column grows by 3. The "- 2"
+                ' 60, CW2 = 40 and the used width is 700, so the rest is 3 and the last column grows by 3. The "- 2"
                 ' leaves room for the right border.
                 Dim CW1 As Integer = CInt((WW * 0.6) / 7)
                 Dim CW2 As Integer = CInt((WW * 0.4) / 7)
 
                 For col = 0 To .ColumnCount - 1
                     If col Mod 2 = 0 Then
-                        If CW1 > 0 Then .Columns(col).Width = CInt(CW1)
+                        If CW1 > 0 Then .Columns(col).Width = CW1
                     Else
-                        If CW2 > 0 Then .Columns(col).Width = CInt(CW2)
+                        If CW2 > 0 Then .Columns(col).Width = CW2
                     End If
                 Next col
                 '//마지막 보더용 1
-                Dim mm As Integer = (CW1 + CW2) * 7
-                Dim nn As Integer = WW - mm - 2
+                Dim usedWidth As Integer = (CW1 + CW2) * 7
+                Dim restWidth As Integer = WW - usedWidth - 2
                 ' The change is applied only if the last column would still have positive width.
-                If (.Columns(.ColumnCount - 1).Width + nn) > 0 Then .Columns(.ColumnCount - 1).Width += nn
+                If (.Columns(.ColumnCount - 1).Width + restWidth) > 0 Then .Columns(.ColumnCount - 1).Width += restWidth
 
                 Dim hei As Integer = CalendarSpread.Height - CalendarSpread.GetColumnHeaderRectangle(0).Height
                 ' Rows get equal shares of the height below the header, and the rounding remainder
@@ -249,7 +249,7 @@ Partial Public Class frmOSMain
                 Dim hei1 As Integer = CInt(hei / 6)
                 If hei > 0 And hei1 > 0 Then
                     For row = 0 To .RowCount - 1
-                        .Rows(row).Height = CInt(hei1)
+                        .Rows(row).Height = hei1
                     Next row
                 End If
                 '//마지막 보더용 1
@@ -305,11 +305,11 @@ Partial Public Class frmOSMain
 
 
             Dim strToday As String = Date.Now.ToString("yyyyMMdd") '//오늘날자
-            Dim strChart As String = ""
+            Dim strJinchal As String = ""
 
-            Dim strTInfo As String = txt_Chart.Text
+            Dim strChart As String = txt_Chart.Text
             Dim strYuhyung As String = Strings.Left(CType(TypeComboBox.SelectedItem, String), 2)
-            Dim sql As String = String.Format(" SELECT wj_sex, wj_birthday, wj_jinchal FROM wj WHERE wj_chart = '{0}'", MySql.Data.MySqlClient.MySqlHelper.EscapeString(strTInfo))
+            Dim sql As String = String.Format(" SELECT wj_sex, wj_birthday, wj_jinchal FROM wj WHERE wj_chart = '{0}'", MySql.Data.MySqlClient.MySqlHelper.EscapeString(strChart))
             Dim table = My_SELECT(myCon, sql, WSREC.DBDir)
             ' The Integer count converts to Boolean, so any row count other than zero is True.
             If table.Rows.Count Then
@@ -325,12 +325,12 @@ Partial Public Class frmOSMain
                     txtSexAge.Text = Mid(strAge, 2, 2) & "/" & strSex
                 End If
 
-                strChart = CType(table.Rows(0)("wj_jinchal"), String) '//진찰유형
+                strJinchal = CType(table.Rows(0)("wj_jinchal"), String) '//진찰유형
 
                 ' There is no Exit For, so if several items start with the same two characters,
                 ' the last one is selected.
                 For i As Integer = 0 To com_Jinchal.Items.Count - 1
-                    If strChart = Strings.Left(CType(com_Jinchal.Items(i), String), 2) Then
+                    If strJinchal = Strings.Left(CType(com_Jinchal.Items(i), String), 2) Then
                         com_Jinchal.SelectedItem = com_Jinchal.Items(i)
                     End If
                 Next
@@ -339,12 +339,12 @@ Partial Public Class frmOSMain
 
             '//위배구를 찾는다.
             Dim strYmd As String = Format(DateInput.Value, "yyyyMMdd")
-            ' With no wj row, strChart stays "" and is passed to JinchalSaupSeek and CalSet as
+            ' With no wj row, strJinchal stays "" and is passed to JinchalSaupSeek and CalSet as
             ' empty.
-            Dim strAMPM As String = JinchalSaupSeek(strChart, strYmd, "")
+            Dim strSaup As String = JinchalSaupSeek(strJinchal, strYmd, "")
 
             '//달력을 Set한다.
-            CalSet(strAMPM, "2", strTInfo, strYuhyung, strChart)
+            CalSet(strSaup, "2", strChart, strYuhyung, strJinchal)
         End If
 
     End Sub
