@@ -8,12 +8,12 @@ Partial Public Class frmOSMain
 
 
     Private Sub WJBhSearch(ByVal Gubun As String)
-        Dim SqlErr As String
+        Dim Sql As String
         Dim Dt As DataTable
         Dim ChkSex As String, ChkBirthday As String
-        Dim nBirthday As String = ""
+        Dim nHp As String = ""
         Dim ChkJinchal As String = ""
-        Dim ChkDrName As String
+        Dim ChkAge As String
         Dim Yoyang As String
         Dim TYmd As String = Date.Now.ToString("yyyyMMdd")
         Dim selChart As String '선택된차트번호
@@ -46,19 +46,19 @@ Partial Public Class frmOSMain
             txt_Suname.Text = Mid(strVal, 11)
 
 
-            SqlErr = String.Format(" SELECT wj_sex, wj_birthday, wj_jinchal FROM wj WHERE wj_chart = '{0}'", MySqlHelper.EscapeString(selChart))
-            Dt = My_SELECT(myCon, SqlErr, WSREC.DBDir)
+            Sql = String.Format(" SELECT wj_sex, wj_birthday, wj_jinchal FROM wj WHERE wj_chart = '{0}'", MySqlHelper.EscapeString(selChart))
+            Dt = My_SELECT(myCon, Sql, WSREC.DBDir)
             If Dt.Rows.Count Then
                 ChkSex = Dt.Rows(0)("wj_sex")
                 ChkBirthday = Dt.Rows(0)("wj_birthday")
                 ' Only the first three characters of the age string are used. From 100 on all three
                 ' are shown; otherwise the leading digit is dropped. For example, "045" shows
                 ' "45/" plus the sex and "102" shows "102/" plus the sex.
-                ChkDrName = AgeCalculate(TYmd, ChkBirthday)
-                If Val(Strings.Left(ChkDrName, 3)) >= 100 Then
-                    txtSexAge.Text = Strings.Left(ChkDrName, 3) & "/" & ChkSex
+                ChkAge = AgeCalculate(TYmd, ChkBirthday)
+                If Val(Strings.Left(ChkAge, 3)) >= 100 Then
+                    txtSexAge.Text = Strings.Left(ChkAge, 3) & "/" & ChkSex
                 Else
-                    txtSexAge.Text = Mid(ChkDrName, 2, 2) & "/" & ChkSex
+                    txtSexAge.Text = Mid(ChkAge, 2, 2) & "/" & ChkSex
                 End If
 
                 ChkJinchal = Dt.Rows(0)("wj_jinchal")
@@ -79,34 +79,34 @@ Partial Public Class frmOSMain
                 birthText = birthDate.ToString("yyyy-MM-dd")
             End If
             txtBirth.Text = birthText
-            nBirthday = hpTelSeekByChart(selChart)
+            nHp = hpTelSeekByChart(selChart)
 
 
             ' A mobile number is shown only when it has at least 10 digits without dashes and
             ' starts with "01"; anything else is cleared.
-            If nBirthday <> "" Then
-                If Replace(nBirthday, "-", "").Length < 10 Then
-                    nBirthday = ""
+            If nHp <> "" Then
+                If Replace(nHp, "-", "").Length < 10 Then
+                    nHp = ""
                 Else
-                    If Strings.Left(nBirthday, 2) = "01" Then
-                        nBirthday = CsString.GetCellPhoneFormatString(nBirthday)
+                    If Strings.Left(nHp, 2) = "01" Then
+                        nHp = CsString.GetCellPhoneFormatString(nHp)
                     Else
-                        nBirthday = ""
+                        nHp = ""
                     End If
                 End If
             End If
-            txtHp.Text = nBirthday
+            txtHp.Text = nHp
 
             ' The age above uses today's date, but the doctor, receipt and record lookups below
             ' use the date picked in DateInput.
             TYmd = Format(DateInput.Value, "yyyyMMdd")
-            Dim Cal As String
-            Cal = JinchalSaupSeek(ChkJinchal, TYmd)
-            lblJinryo.Text = GetYHText(Cal)
+            Dim Saup As String
+            Saup = JinchalSaupSeek(ChkJinchal, TYmd)
+            lblJinryo.Text = GetYHText(Saup)
 
-            JrSet(selChart, Yoyang, ChkJinchal, TYmd, DbName, Cal)
+            JrSet(selChart, Yoyang, ChkJinchal, TYmd, DbName, Saup)
 
-            If ChartRecord.Chart = "" Then CalSet(Cal, "2", selChart, Yoyang, ChkJinchal)
+            If ChartRecord.Chart = "" Then CalSet(Saup, "2", selChart, Yoyang, ChkJinchal)
 
             KcRead(TYmd, selChart)
 
@@ -121,7 +121,7 @@ Partial Public Class frmOSMain
 
 
             ' kSetup11 = "Y" is the same flag that makes GetYHText show 한방 rather than 양방.
-            If WKSREC(Val(Cal)).kSetup11 = "Y" Then
+            If WKSREC(Val(Saup)).kSetup11 = "Y" Then
                 Call chamgoSjc(selChart, True)
             Else
                 Call chamgoSjc(selChart, False)
@@ -138,14 +138,14 @@ Partial Public Class frmOSMain
     ''' text order is date order. With no match the code is "01" and Kwamok is "".
     ''' </summary>
     Function JinchalSaupSeek(Jinchal As String, ByRef Ymd As String, Optional ByRef Kwamok As String = "") As String
-        Dim SqlErr As String
+        Dim Sql As String
         Dim Dt As DataTable
-        SqlErr = " SELECT doctor_saup, doctor_kwamok FROM doctor "
-        SqlErr = SqlErr & " WHERE doctor_code = '" & MySqlHelper.EscapeString(If(Jinchal, "")) & "' "
-        SqlErr = SqlErr & " AND (( doctor_jungji = '' AND doctor_ymd <= '" & MySqlHelper.EscapeString(If(Ymd, "")) & "' ) "
-        SqlErr = SqlErr & " OR ( doctor_jungji <> '' AND doctor_ymd <= '" & MySqlHelper.EscapeString(If(Ymd, "")) & "' AND doctor_jungji >= '" & MySqlHelper.EscapeString(If(Ymd, "")) & "' )) "
-        SqlErr = SqlErr + " ORDER BY doctor_ymd DESC "
-        Dt = My_SELECT(myCon, SqlErr, WSREC.DBDir)
+        Sql = " SELECT doctor_saup, doctor_kwamok FROM doctor "
+        Sql = Sql & " WHERE doctor_code = '" & MySqlHelper.EscapeString(If(Jinchal, "")) & "' "
+        Sql = Sql & " AND (( doctor_jungji = '' AND doctor_ymd <= '" & MySqlHelper.EscapeString(If(Ymd, "")) & "' ) "
+        Sql = Sql & " OR ( doctor_jungji <> '' AND doctor_ymd <= '" & MySqlHelper.EscapeString(If(Ymd, "")) & "' AND doctor_jungji >= '" & MySqlHelper.EscapeString(If(Ymd, "")) & "' )) "
+        Sql = Sql + " ORDER BY doctor_ymd DESC "
+        Dt = My_SELECT(myCon, Sql, WSREC.DBDir)
         If Dt.Rows.Count = 0 Then
             JinchalSaupSeek = "01"
             Kwamok = ""
@@ -174,8 +174,8 @@ Partial Public Class frmOSMain
     ''' </summary>
     Private Sub com_Jinchal_SelectedIndexChanged(sender As Object, e As EventArgs) Handles com_Jinchal.SelectedIndexChanged
         Dim ChkChart As String, ChkYh As String, ChkJinchal As String
-        Dim TYmd As String, Cal As String
-        Dim ChkDrName As String = ""
+        Dim TYmd As String, Saup As String
+        Dim Kwamok As String = ""
 
         ChkChart = txt_Chart.Text
         ChkYh = Strings.Left(TypeComboBox.SelectedItem, 2)
@@ -183,8 +183,8 @@ Partial Public Class frmOSMain
 
         TYmd = Format(DateInput.Value, "yyyyMMdd")
 
-        Cal = JinchalSaupSeek(ChkJinchal, TYmd, ChkDrName)
-        CalSet(Cal, "2", ChkChart, ChkYh, ChkJinchal)
+        Saup = JinchalSaupSeek(ChkJinchal, TYmd, Kwamok)
+        CalSet(Saup, "2", ChkChart, ChkYh, ChkJinchal)
 
     End Sub
 
@@ -268,7 +268,6 @@ Partial Public Class frmOSMain
         With spr.ActiveSheet
             If .RowCount = 0 Then Exit Sub
 
-            Dim iVisibleCnt As Integer = 0
             Dim sSearchText As String
 
             spr.SuspendLayout()
@@ -293,9 +292,6 @@ Partial Public Class frmOSMain
                                 If CellStrValue.IndexOf(sSearchText, 0, CellStrValue.Length, StringComparison.InvariantCultureIgnoreCase) = -1 Then
                                     .Rows(iRowIndex).Visible = False
                                 End If
-
-                                If .Rows(iRowIndex).Visible = True Then iVisibleCnt += 1
-
                             End If
                         End If
                     Next
@@ -308,7 +304,7 @@ Partial Public Class frmOSMain
     Private Sub sprOutdg0_ButtonClicked(sender As Object, e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles sprOutdg0.ButtonClicked, sprOutdg1.ButtonClicked
         Dim Sheet As FarPoint.Win.Spread.SheetView
         Dim Suname, Chart, Drcode, gRecord As String
-        Dim nai() As String, Yuhyung, TYmd As String, ChkDrName, CalJin As String, Cal As String
+        Dim nai() As String, Yuhyung, TYmd As String, SaupDb As String, Saup As String
         Dim tblRcp As String
         Dim sbGbn As String = "0"
         Dim sprID As FarPoint.Win.Spread.FpSpread
@@ -341,29 +337,25 @@ Partial Public Class frmOSMain
             ' For example, "09:30" becomes "0930", the form jd_time is matched in.
             JinTime = Replace(CellX(Sheet, e.Row, "시간").Value, ":", "")
 
-            Dim CalGbn As String = Drcode
-            ChkDrName = ""
-
-            Cal = JinchalSaupSeek(CalGbn, TYmd, ChkDrName)
-            lblJinryo.Text = GetYHText(Cal)
+            Saup = JinchalSaupSeek(Drcode, TYmd)
+            lblJinryo.Text = GetYHText(Saup)
 
             ' Receipts live in one table per month, named JRTABLE plus the yyyyMM part of TYmd.
             tblRcp = JRTABLE & Strings.Left(TYmd, 6)
-            CalJin = String.Format("{0}{1}", If(Hanbang, WSREC.MisDir, WSREC.JinryoDir), Cal)
+            SaupDb = String.Format("{0}{1}", If(Hanbang, WSREC.MisDir, WSREC.JinryoDir), Saup)
 
 
             If Trim(Chart) <> "" Then
-                ChkDrName = .Name
                 ' The spread name picks the target. The waiting list writes jd_boryu and jd_sayu
                 ' for the row with this time. The treatment list writes jr_chktime, skipping jr_dc
                 ' = '1' rows and limited to DeptCode.
-                Select Case ChkDrName
+                Select Case .Name
                     Case "sprOutdg0"
                         Dim sajin_sayu As String = CellX(Sheet, e.Row, "내원사유").Value
-                        JdData.Update(Cal, TYmd, Chart, Nothing, Drcode, String.Format(" jd_boryu = '{0}', jd_sayu = '{1}'", sbGbn, MySqlHelper.EscapeString(If(sajin_sayu, ""))), String.Format(" AND jd_time = '{0}'", MySqlHelper.EscapeString(If(JinTime, ""))))
+                        JdData.Update(Saup, TYmd, Chart, Nothing, Drcode, String.Format(" jd_boryu = '{0}', jd_sayu = '{1}'", sbGbn, MySqlHelper.EscapeString(If(sajin_sayu, ""))), String.Format(" AND jd_time = '{0}'", MySqlHelper.EscapeString(If(JinTime, ""))))
 
                     Case "sprOutdg1"
-                        JrData.Update(CalJin, tblRcp, Cal, TYmd, Chart, Nothing, Drcode, String.Format(" jr_chktime = '{0}'", sbGbn), String.Format("AND jr_dc <> '1' AND jr_weibgu = '{0}'", MySqlHelper.EscapeString(If(DeptCode, ""))))
+                        JrData.Update(SaupDb, tblRcp, Saup, TYmd, Chart, Nothing, Drcode, String.Format(" jr_chktime = '{0}'", sbGbn), String.Format("AND jr_dc <> '1' AND jr_weibgu = '{0}'", MySqlHelper.EscapeString(If(DeptCode, ""))))
 
                 End Select
 
@@ -430,8 +422,6 @@ Partial Public Class frmOSMain
     ''' </summary>
     Private Sub chkjin_MouseHover(sender As Object, e As EventArgs) Handles chkjin.MouseHover
         Dim chkList As New List(Of String)
-        Dim sJin As String
-        Dim Ckk As String
         For i As Integer = 0 To chkjin.Properties.Items.Count - 1
             If chkjin.Properties.Items(i).CheckState = System.Windows.Forms.CheckState.Checked Then
                 chkList.Add(chkjin.Properties.Items(i).ToString)
@@ -439,23 +429,20 @@ Partial Public Class frmOSMain
         Next
 
 
-        Dim jumjin As New System.Text.StringBuilder
+        Dim roomText As New System.Text.StringBuilder
 
-        jumjin.AppendLine()
+        roomText.AppendLine()
 
         For i As Integer = 0 To chkList.Count - 1
-            jumjin.AppendLine(String.Format("{0}      ", String.Format("{0}", chkList(i))))
-            jumjin.AppendLine()
+            roomText.AppendLine(String.Format("{0}      ", chkList(i)))
+            roomText.AppendLine()
         Next
-
-        sJin = jumjin.ToString
-        Ckk = "◈ ◈ ◈ 진료실 ◈ ◈ ◈"
 
         Dim mySuperTooltip As New DevExpress.Utils.SuperToolTip()
         Dim args As New DevExpress.Utils.SuperToolTipSetupArgs
 
-        args.Title.Text = Ckk
-        args.Contents.Text = jumjin.ToString
+        args.Title.Text = "◈ ◈ ◈ 진료실 ◈ ◈ ◈"
+        args.Contents.Text = roomText.ToString
         mySuperTooltip.Setup(args)
         chkjin.SuperTip = mySuperTooltip
 
@@ -474,7 +461,7 @@ Partial Public Class frmOSMain
 
     Private Sub SaveChkCmdjinchal()
         isUpdating = True
-        Dim ChkCheked_jinchal() As String
+        Dim ChkChecked_jinchal() As String
         Dim i, j, n As Integer
         For i = 0 To chkjin.Properties.Items.Count - 1
             If chkjin.Properties.Items(i).CheckState = CheckState.Checked Then
@@ -483,7 +470,7 @@ Partial Public Class frmOSMain
         Next
         ' ReDim takes an upper bound, so this gives j + 1 slots. For example, 3 checked rooms give
         ' indexes 0 to 3.
-        ReDim Preserve ChkCheked_jinchal(CInt(j))
+        ReDim Preserve ChkChecked_jinchal(j)
 
 
         '항상 새로 저장 2021-02-09
@@ -491,17 +478,17 @@ Partial Public Class frmOSMain
         If chkjin.Properties.Items.Count <> j Then '전체가 아니면.
             For i = 0 To chkjin.Properties.Items.Count - 1
                 If chkjin.Properties.Items(i).CheckState = CheckState.Checked Then
-                    ChkCheked_jinchal(n) = Strings.Left(CType(chkjin.Properties.Items(i).Value, Object).ToString, 2)
-                    My.Settings.mycomset.Add(ChkCheked_jinchal(n).ToString)
+                    ChkChecked_jinchal(n) = Strings.Left(chkjin.Properties.Items(i).Value.ToString, 2)
+                    My.Settings.mycomset.Add(ChkChecked_jinchal(n))
                     n += 1
                 End If
             Next
             My.Settings.Save()
         Else '전체 이면
-            ReDim Preserve ChkCheked_jinchal(CInt(chkjin.Properties.Items.Count - 1))
+            ReDim Preserve ChkChecked_jinchal(chkjin.Properties.Items.Count - 1)
             For i = 0 To chkjin.Properties.Items.Count - 1
-                ChkCheked_jinchal(i) = Strings.Left(CType(chkjin.Properties.Items(i).Value, Object).ToString, 2)
-                My.Settings.mycomset.Add(ChkCheked_jinchal(i).ToString)
+                ChkChecked_jinchal(i) = Strings.Left(chkjin.Properties.Items(i).Value.ToString, 2)
+                My.Settings.mycomset.Add(ChkChecked_jinchal(i))
             Next
             My.Settings.Save()
         End If
