@@ -27,8 +27,8 @@ Partial Public Class frmOSMain
         Select Case e.KeyCode
             Case Keys.OemQuestion
                 e.Handled = False
-            ' Key codes 96 to 105 are NumPad0 to NumPad9, so the keypad digits stay usable.
-            Case 96 To 105
+            ' The keypad digits stay usable.
+            Case Keys.NumPad0 To Keys.NumPad9
                 e.Handled = False
             Case Keys.Decimal, Keys.OemPeriod
                 e.Handled = False
@@ -54,9 +54,9 @@ Partial Public Class frmOSMain
 
     Private Sub sprCBSk_KeyPress(sender As Object, e As KeyPressEventArgs) Handles CbskSpread.KeyPress
         '0~9  '.  : 숫자만 입력되도록
-        If (e.KeyChar = Convert.ToChar(8) Or
+        If (e.KeyChar = ControlChars.Back Or
             (e.KeyChar >= "."C And e.KeyChar < ":"C) _
-            Or e.KeyChar = "/"c Or e.KeyChar = Convert.ToChar(46)) = False Then
+            Or e.KeyChar = "/"c Or e.KeyChar = "."c) = False Then
             e.Handled = True
         End If
     End Sub
@@ -170,19 +170,19 @@ Partial Public Class frmOSMain
         ' Resize forces the panel hidden first so the branch below always re-shows it at a freshly
         ' computed position.
         If Resize Then
-            CType(panel, Object).Visible = False
+            panel.Visible = False
         End If
-        If CType(panel, Object).Visible = False Then
-            CType(panel, Object).Parent = Me
-            CType(panel, Object).BringToFront()
+        If panel.Visible = False Then
+            panel.Parent = Me
+            panel.BringToFront()
             ' The panel sits 46 px left of the top button strip, clamped at 0 so a narrow window
             ' keeps it on screen.
             Dim x = pnl_Top0.Width - SpnlTopBtn.Width - 46
             If x < 0 Then x = 0
-            CType(panel, Object).Location = New Point(x, 32)
-            CType(panel, Object).Visible = True
+            panel.Location = New Point(x, 32)
+            panel.Visible = True
         Else
-            CType(panel, Object).Visible = False
+            panel.Visible = False
         End If
 
     End Sub
@@ -203,19 +203,19 @@ Partial Public Class frmOSMain
     End Sub
 
     Private Sub btnDispalySave_Click(sender As Object, e As EventArgs) Handles btnDispalySave.Click
-        layoutxygoal()
+        layoutSave()
         Msg("화면을 저장하였습니다.", MessageBoxButtons.OK, 1, "")
     End Sub
 
     Private Sub btnDispalyReset_Click(sender As Object, e As EventArgs) Handles btnDispalyReset.Click
         ' The reset sizes are applied first and then saved, so the defaults survive a restart.
         layoutReset()
-        layoutxygoal()
+        layoutSave()
         Msg("화면을 초기화하였습니다.", MessageBoxButtons.OK, 1, "")
     End Sub
 
     Private Sub layoutNew()
-        ' Index order here must match the order layoutxygoal writes, or sizes land on the wrong
+        ' Index order here must match the order layoutSave writes, or sizes land on the wrong
         ' controls.
         Dim mySet As New My.MySettings
 
@@ -254,12 +254,12 @@ Partial Public Class frmOSMain
             pnlChamgo02.Height = mySet.myLSet(27)
         End If
     End Sub
-    Private Sub layoutxygoal(Optional savedValue As Boolean = False)
+    Private Sub layoutSave(Optional defaultSizes As Boolean = False)
         Dim LayOutArr() As Integer
         ' Gives 28 slots, indexes 0 to 27, one width and one height for each of the 14 controls.
         ReDim Preserve LayOutArr(27)
-        If savedValue = True Then
-            ' With savedValue set, fixed default sizes are stored instead of the current control
+        If defaultSizes = True Then
+            ' With defaultSizes set, fixed default sizes are stored instead of the current control
             ' sizes.
             LayOutArr(0) = 378
             LayOutArr(1) = 926
@@ -363,7 +363,7 @@ Partial Public Class frmOSMain
         pnljiwonBtn.Height = 399
         pnlNurseRBack.Width = 598
         pnlNurseRBack.Height = 443
-        ' Only the sizes change here; nothing is stored until layoutxygoal runs.
+        ' Only the sizes change here; nothing is stored until layoutSave runs.
         Update()
     End Sub
 
@@ -435,20 +435,20 @@ Partial Public Class frmOSMain
 
         If frmJiwonResult.JiwonResult(ymd, mcode, True) Then
             With frmJiwonResult
-                Dim w = AgeCalculate(ChartRecord.Ymd, wjBirthSeek(ChartRecord.Chart, ""))
+                Dim age = AgeCalculate(ChartRecord.Ymd, wjBirthSeek(ChartRecord.Chart, ""))
                 ' The first three characters are years and the rest months; for example "00503"
                 ' gives 5 and 3.
-                Dim w1 As String = Val(Mid(w, 1, 3))
-                Dim w2 As String = Val(Mid(w, 4))
+                Dim years As String = Val(Mid(age, 1, 3))
+                Dim months As String = Val(Mid(age, 4))
                 .txt_Chart.Text = ChartRecord.Chart
                 .txt_SuName.Text = ChartRecord.Suname
 
                 ' Under 8 years the age shows years and months, for example "5세3개월"; from 8 up
                 ' only years.
-                If w1 < 8 Then
-                    .txt_age.Text = w1 & "세" & w2 & "개월"
+                If years < 8 Then
+                    .txt_age.Text = years & "세" & months & "개월"
                 Else
-                    .txt_age.Text = w1 & "세"
+                    .txt_age.Text = years & "세"
                 End If
 
                 .dt_STymd.Value = Schedule
