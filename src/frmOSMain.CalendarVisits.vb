@@ -367,10 +367,10 @@ WHERE (doctor_jungji = '' OR (doctor_jungji <> '' AND doctor_jungji >= '{nDT}'))
 
     End Function
 
-    Friend Function GetJinchalListFormCheckboxItem() As List(Of String)
+    Friend Function GetJinchalListFromCheckboxItem() As List(Of String)
         ' Gives an empty list when nothing is checked.
-        Dim arrJincal = chkjin.Properties.Items.Where(Function(item) item.CheckState = CheckState.Checked).Select(Function(item) Strings.Left(item.ToString, 2)).ToList()
-        Return arrJincal
+        Dim jinchalList = chkjin.Properties.Items.Where(Function(item) item.CheckState = CheckState.Checked).Select(Function(item) Strings.Left(item.ToString, 2)).ToList()
+        Return jinchalList
     End Function
 
     Public Sub Outdg()

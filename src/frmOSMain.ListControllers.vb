@@ -30,7 +30,6 @@ Partial Public Class frmOSMain
 
     Private Sub HandleSpread0CellClick(s As Object, e As CellClickEventArgs)
         If e.ColumnHeader Then
-            Dim spread = spr(0)
             ' Only a left click on the first header row sorts. Fixed row data is re-applied after
             ' the sort, and the search combo is hidden.
             If e.Button = MouseButtons.Left And e.ColumnHeader AndAlso e.ActualRowLayoutIndex = 0 Then
@@ -44,7 +43,6 @@ Partial Public Class frmOSMain
 
     Private Sub HandleSpread1CellClick(s As Object, e As CellClickEventArgs)
         If e.ColumnHeader Then
-            Dim spread = spr(1)
             If e.Button = MouseButtons.Left And e.ColumnHeader AndAlso e.ActualRowLayoutIndex = 0 Then
                 Spd.SpreadSort(spr(1), e)
                 spr(1).Refresh()
@@ -56,7 +54,6 @@ Partial Public Class frmOSMain
 
     Private Sub HandleSpread1HeaderSortClick(s As Object, e As CellClickEventArgs)
         If e.ColumnHeader Then
-            Dim spread = spr(1)
             If e.Button = MouseButtons.Left And e.ColumnHeader AndAlso e.ActualRowLayoutIndex = 0 Then
                 Spd.SpreadSort(spr(1), e)
                 spr(1).Refresh()
@@ -105,9 +102,7 @@ Partial Public Class frmOSMain
         Public Sub SetColumnHeader()
             ' The sheet needs at least docList.Count columns, one per doctor in list order.
             For columnIdx As Integer = 0 To docList.Count - 1
-                Dim m As DoctorModel
-                m = docList(columnIdx)
-                Sv.ColumnHeader.Columns(columnIdx).Label = m.myung
+                Sv.ColumnHeader.Columns(columnIdx).Label = docList(columnIdx).myung
             Next
         End Sub
 
@@ -227,7 +222,7 @@ WHERE (doctor_jungji = '' OR (doctor_jungji <> '' AND doctor_jungji >= '{tpymd}'
         End Sub
 
         Private Sub SetTpList_대기자()
-            Dim jinchalList As List(Of String) = frmMain.GetJinchalListFormCheckboxItem()
+            Dim jinchalList As List(Of String) = frmMain.GetJinchalListFromCheckboxItem()
             Dim addQuery As String = Nothing
             ' With no checked doctors, no jinchal filter is added and every doctor's patients are
             ' listed.
@@ -267,20 +262,20 @@ WHERE (doctor_jungji = '' OR (doctor_jungji <> '' AND doctor_jungji >= '{tpymd}'
             For Each doc In docList
                 Dim dir = If(doc.kwamok >= "80", WSREC.MisDir, WSREC.JinryoDir) & doc.saup
                 Dim table = $"jr{Strings.Left(_dateYmd, 6)}"
-                Dim chart As String
-                Dim ToEtc21List As List(Of String) = frmMain.GetJinchalListFormCheckboxItem
-                chart = $"
+                Dim sWhere As String
+                Dim jinchalList As List(Of String) = frmMain.GetJinchalListFromCheckboxItem
+                sWhere = $"
 AND jr_weibgu = '2'
 AND jr_ymd = '{_dateYmd}'
 AND jr_dc <> '1'"
-                If ToEtc21List.Count > 0 Then
-                    chart += $"
-AND jr_jinchal IN ('{Join(ToEtc21List.ToArray, "','")}')"
+                If jinchalList.Count > 0 Then
+                    sWhere += $"
+AND jr_jinchal IN ('{Join(jinchalList.ToArray, "','")}')"
                 End If
                 Dim tjrList =
                     JrData.GetList(dir, table,
                                           "jr_saup, jr_suname, jr_chart, jr_age, jr_sex, jr_chktime, jr_jinchal, jr_ymd, jr_yuhyung, jr_chojae, jr_indate, jr_time, jr_jy, jr_etc21",
-                                          chart)
+                                          sWhere)
                 jrList.AddRange(tjrList)
             Next
 
@@ -306,7 +301,7 @@ AND jr_jinchal IN ('{Join(ToEtc21List.ToArray, "','")}')"
         End Sub
 
         Private Sub SetTpList_Consult()
-            Dim jinchalList As List(Of String) = frmMain.GetJinchalListFormCheckboxItem()
+            Dim jinchalList As List(Of String) = frmMain.GetJinchalListFromCheckboxItem()
             Dim addQuery As String = Nothing
             If jinchalList.Count > 0 Then
                 addQuery = $" AND jd_jinchal IN ('{Join(jinchalList.ToArray, "','")}') "

@@ -102,9 +102,9 @@ Partial Public Class frmOSMain
 
         Private Function GetDocList() As List(Of DoctorModel)
             ' Grouping by doctor_saup leaves one row per doctor_saup, ordered by it.
-            Dim lstStbun4 = DoctorData.GetList("doctor_saup, doctor_kwamok, doctor_code, doctor_myung",
+            Dim docList = DoctorData.GetList("doctor_saup, doctor_kwamok, doctor_code, doctor_myung",
                                                String.Concat(DoctorData.GetWhereSql_InDoctor(_dateYmd, Nothing), " GROUP BY doctor_saup ORDER BY doctor_saup"))
-            Return lstStbun4
+            Return docList
         End Function
 
         Partial Public Class DgInfoSet

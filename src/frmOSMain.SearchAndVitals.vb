@@ -490,10 +490,10 @@ AfterIn2:
 
     Private Sub btnGraphShow_Click(sender As Object, e As EventArgs) Handles btnGraphShow.Click
         ' The callback does nothing; the graph form is shown modally.
-        Dim _X1 As ComPublic.frmKichoGumsa = New ComPublic.frmKichoGumsa(ChartRecord, mUsrR, Sub()
+        Dim frmGraph As ComPublic.frmKichoGumsa = New ComPublic.frmKichoGumsa(ChartRecord, mUsrR, Sub()
 
                                                                                             End Sub)
-        _X1.ShowDialog()
+        frmGraph.ShowDialog()
     End Sub
 
 

@@ -20,9 +20,9 @@ Partial Public Class frmOSMain
             Private Function GetState_수술(opList As List(Of cspModCommon.OperationModel), jr As jrRecord)
                 ' Find stops at the first match, so later operations for the same chart are
                 ' ignored.
-                Dim tParam = opList.Find(Function(x) x.chart = jr.Chart).gubun
+                Dim gubun = opList.Find(Function(x) x.chart = jr.Chart).gubun
 
-                Select Case tParam
+                Select Case gubun
                     Case "2"
                         Return "수술대기중"
                     Case "3"
