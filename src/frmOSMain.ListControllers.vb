@@ -388,8 +388,8 @@ AND jr_jinchal IN ('{Join(jinchalList.ToArray, "','")}')"
         End Function
 
         Private Sub SetSpreadDisplay_공통(jr As jrRecord, row As Integer)
-            Dim chkst = New modOSDataSeek.ChartStruct(jr)
-            CELLX(CurrentSheet, row, "tags").Tag = chkst
+            Dim cs = New modOSDataSeek.ChartStruct(jr)
+            CELLX(CurrentSheet, row, "tags").Tag = cs
 
             CurrentSheet.Cells(row, 0).Tag = jr.Saup
             CurrentSheet.Cells(row, 0).Value = GetYHText(jr.Saup)
@@ -421,8 +421,8 @@ AND jr_jinchal IN ('{Join(jinchalList.ToArray, "','")}')"
                 CurrentSheet.Cells(row, CurrentSheet.Columns("응급").Index).Value = "응급"
                 CurrentSheet.Cells(row, CurrentSheet.Columns("응급").Index).ForeColor = Color.Red
             End If
-            CELLX(CurrentSheet, row, "핸드폰번호").Value = chkst.PhoneNum
-            CELLX(CurrentSheet, row, "생년월일").Value = chkst.BirthDay
+            CELLX(CurrentSheet, row, "핸드폰번호").Value = cs.PhoneNum
+            CELLX(CurrentSheet, row, "생년월일").Value = cs.BirthDay
         End Sub
 
         Private Sub SetSpreadDisplay_대기자(jr As jrRecord, jd As JdModel, row As Integer)

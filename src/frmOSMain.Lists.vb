@@ -123,10 +123,10 @@ Partial Public Class frmOSMain
     ''' </summary>
     Private Function sprCDclick(gubun As Integer, Anum As Integer)
         Dim rChart As String = "", rSname As String = "", rNai As String = "", rDam As String = "", rYuhyung As String = "", rSaup As String = ""
-        Dim rbsCode As String = "", rBirth As String = "", rHp As String = ""
+        Dim rJinryo As String = "", rBirth As String = "", rHp As String = ""
         Dim spr As SheetView = sprOutdg(gubun)(Anum).Sheets(0)
 
-        rbsCode = spr.Cells(spr.ActiveRowIndex, 0).Value
+        rJinryo = spr.Cells(spr.ActiveRowIndex, 0).Value
         rSaup = CStr(spr.Cells(spr.ActiveRowIndex, 0).Tag)
 
         rSname = CStr(spr.Cells(spr.ActiveRowIndex, spr.Columns("수진자명").Index).Value)
@@ -181,7 +181,7 @@ Partial Public Class frmOSMain
         End If
 
 
-        lblJinryo.Text = rbsCode
+        lblJinryo.Text = rJinryo
 
         Return rSaup
     End Function

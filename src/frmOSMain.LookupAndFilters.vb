@@ -304,7 +304,7 @@ Partial Public Class frmOSMain
     Private Sub sprOutdg0_ButtonClicked(sender As Object, e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles sprOutdg0.ButtonClicked, sprOutdg1.ButtonClicked
         Dim Sheet As FarPoint.Win.Spread.SheetView
         Dim Suname, Chart, Drcode, gRecord As String
-        Dim nai() As String, Yuhyung, TYmd As String, SaupDb As String, Saup As String
+        Dim nai() As String, Sex, TYmd As String, SaupDb As String, Saup As String
         Dim tblRcp As String
         Dim sbGbn As String = "0"
         Dim sprID As FarPoint.Win.Spread.FpSpread
@@ -329,7 +329,7 @@ Partial Public Class frmOSMain
             Chart = CellX(Sheet, e.Row, "차트번호").Value
             ' The age cell is expected to hold a '/' so that nai(1) exists.
             nai = CellX(Sheet, e.Row, "나이").Value.Split("/")
-            Yuhyung = nai(0)
+            Sex = nai(0)
             ChoReJin = nai(1)
             ChoReJin = CellX(Sheet, e.Row, "초재진").Value
             Drcode = Strings.Left(CellX(Sheet, e.Row, "담당의").Value, 2)
