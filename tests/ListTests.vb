@@ -1,7 +1,7 @@
 Imports FarPoint.Win.Spread
 
 ''' <summary>
-''' Jobs 2 to 6: the waiting, finished and consult lists, the per-doctor counts and the exam-room filter.
+''' The waiting, finished and consult lists, the per-doctor counts and the exam-room filter.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class ListTests

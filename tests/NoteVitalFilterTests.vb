@@ -1,7 +1,7 @@
 Imports FarPoint.Win.Spread
 
 ''' <summary>
-''' Jobs 11 to 15: special note, vital signs, exam-room change, hold check, header filters and sorting.
+''' Special note, vital signs, exam-room change, hold check, header filters and sorting.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class NoteVitalFilterTests
@@ -38,7 +38,7 @@ Public Class NoteVitalFilterTests
         Station.Invoke(f, handler, grid, New CellClickEventArgs(headerRow, col, MouseButtons.Left, True))
     End Sub
 
-    ' Job 11: the note is loaded with the patient, formatted from the font menu and saved.
+    ' The note is loaded with the patient, formatted from the font menu and saved.
     <Test>
     Public Sub SpecialNote_FontMenuFormatsAndSaveWritesTextAndRtf()
         Dim f = OpenWithPatient(Sub() Station.Exec("UPDATE cs2002.wj SET wj_chamgo = '페니실린' WHERE wj_chart = '00000001'"))
@@ -67,7 +67,7 @@ Public Class NoteVitalFilterTests
         Assert.IsTrue(f.rtb_C02.SelectionFont.Bold)
     End Sub
 
-    ' Job 12: clicking the empty date stamps now; saving writes the row and reloads the sheet.
+    ' Clicking the empty date stamps now; saving writes the row and reloads the sheet.
     <Test>
     Public Sub VitalSigns_StampSaveAndReload()
         Dim f = OpenWithPatient()
@@ -87,7 +87,7 @@ Public Class NoteVitalFilterTests
         CollectionAssert.AreEqual({"저장이 완료되었습니다."}, Station.Messages)
     End Sub
 
-    ' Job 12 rules: a row needs a date and a value; a hidden stored row is deleted; a hidden new row is never written.
+    ' Vital-sign rules: a row needs a date and a value; a hidden stored row is deleted; a hidden new row is never written.
     <Test>
     Public Sub VitalSigns_SaveAndDeleteRules()
         Dim f = OpenWithPatient(Sub()
@@ -111,7 +111,7 @@ Public Class NoteVitalFilterTests
         Assert.AreEqual("1", Station.Scalar("SELECT COUNT(*) FROM cs2002.kc"))
     End Sub
 
-    ' Job 12: only digits, '.', '/' and backspace go in; without a patient saving refuses; the graph opens.
+    ' Only digits, '.', '/' and backspace go in; without a patient saving refuses; the graph opens.
     <Test>
     Public Sub VitalSigns_NumberKeysNoPatientAndGraph()
         Dim f = OpenWithPatient(Sub() Station.Exec($"INSERT INTO cs2002.kc (kc_chart, kc_ymd, kc_kctime, kc_1) VALUES ('00000001', '{Station.Today}', '0800', '36.5')"))
@@ -145,7 +145,7 @@ Public Class NoteVitalFilterTests
         CollectionAssert.AreEqual({"환자를 먼저 선택해 주세요!!"}, Station.Messages)
     End Sub
 
-    ' Job 13: a confirmed change moves the waiting patient to the other room and reloads the list.
+    ' A confirmed change moves the waiting patient to the other room and reloads the list.
     <Test>
     Public Sub RoomChange_ConfirmedUpdatesJdAndReloads()
         Dim f = OpenWithPatient()
@@ -157,7 +157,7 @@ Public Class NoteVitalFilterTests
         Assert.AreEqual("02 이의사", sv.Cells(RowOf(sv, "00000001"), sv.Columns("담당의").Index).Value)
     End Sub
 
-    ' Job 13 error paths: refused, nobody chosen, not waiting (진료중).
+    ' Room change error paths: refused, nobody chosen, not waiting (진료중).
     <Test>
     Public Sub RoomChange_RefusedNoneChosenAndNotWaiting()
         Dim f = OpenWithPatient(Sub() Station.Waiting("00000003", "이몽룡", time:="100000", check:="3"), pickIt:=False)
@@ -179,7 +179,7 @@ Public Class NoteVitalFilterTests
         Assert.AreEqual("01", Station.Scalar("SELECT jd_jinchal FROM cs2002.jd WHERE jd_chart = '00000003'"))
     End Sub
 
-    ' Job 14: ticking 보 writes jd_boryu and jd_sayu on the waiting list, jr_chktime on the finished list.
+    ' Ticking 보 writes jd_boryu and jd_sayu on the waiting list, jr_chktime on the finished list.
     <Test>
     Public Sub HoldCheck_WritesWaitingAndFinishedLists()
         Dim f = OpenWithPatient(Sub() Station.Exec($"INSERT INTO jinryo01.jr{Station.Month} SET jr_saup = '01', jr_ymd = '{Station.Today}', jr_chart = '00000009', jr_suname = '변학도', jr_sex = 'M', jr_age = '50', jr_yuhyung = '04', jr_jinchal = '01', jr_indate = '{Station.Today}101500'"), pickIt:=False)
@@ -202,7 +202,7 @@ Public Class NoteVitalFilterTests
         Assert.AreEqual("1", Station.Scalar($"SELECT jr_chktime FROM jinryo01.jr{Station.Month} WHERE jr_chart = '00000009'"))
     End Sub
 
-    ' Job 15: the value list of a column filters by typed text and keeps filtering after the timer's reload; Enter goes to the first visible row; the top header sorts.
+    ' The value list of a column filters by typed text and keeps filtering after the timer's reload; Enter goes to the first visible row; the top header sorts.
     <Test>
     Public Sub HeaderFilter_ValueListTypingEnterAndSort()
         Dim f = OpenWithPatient(Sub() Station.Waiting("00000003", "이몽룡", time:="100000"), pickIt:=False)
@@ -229,7 +229,7 @@ Public Class NoteVitalFilterTests
         Assert.AreEqual("홍길동,이몽룡,성춘향,김춘향", Visible(sv, "수진자명"))
     End Sub
 
-    ' Job 15 rules: the 보 header cycles ▣ / □ / blank, keeps a text filter of another column, and the top row does not cycle.
+    ' Header filter rules: the 보 header cycles ▣ / □ / blank, keeps a text filter of another column, and the top row does not cycle.
     <Test>
     Public Sub HeaderFilter_HoldCycleCombinesWithTextFilter()
         Dim f = OpenWithPatient(Sub() Station.Waiting("00000003", "이몽룡", time:="100000", more:=", jd_boryu = '1'"), pickIt:=False)

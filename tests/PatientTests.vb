@@ -2,7 +2,7 @@ Imports cspModCommon
 Imports FarPoint.Win.Spread
 
 ''' <summary>
-''' Jobs 7 to 10: selecting, finding and looking up a patient, and the visit calendar.
+''' Selecting, finding and looking up a patient, and the visit calendar.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class PatientTests

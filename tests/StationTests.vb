@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 1: opening the station.
+''' Opening the station.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class StationTests

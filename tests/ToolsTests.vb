@@ -2,7 +2,7 @@ Imports DevComponents.DotNetBar.Controls
 Imports FarPoint.Win.Spread
 
 ''' <summary>
-''' Jobs 16 to 25: column and screen set-up, nurse codes and records, the EMR forms menu, results
+''' Column and screen set-up, nurse codes and records, the EMR forms menu, results
 ''' and the suite's screens, the vital-sign item set-up, new/cancel/exit, the record host and the
 ''' button hints.
 ''' </summary>
@@ -46,7 +46,7 @@ Public Class ToolsTests
     End Function
 
     <Test>
-    Public Sub Job16_ColumnEditorLayoutAndSavedColumns_ComeBackOnNextOpen()
+    Public Sub ColumnEditorLayoutAndSavedColumns_ComeBackOnNextOpen()
         Dim f = Station.Open(Sub() Rows())
         WhenShown(Function(d) d.Text.StartsWith("열 설정"),
                   Sub(d)
@@ -91,7 +91,7 @@ Public Class ToolsTests
     End Sub
 
     <Test>
-    Public Sub Job17_ScreenLayout_SavedInOrder_RestoredOnNextOpen_AndReset()
+    Public Sub ScreenLayout_SavedInOrder_RestoredOnNextOpen_AndReset()
         Dim f = Station.Open()
         Click(f, "btnTop설정_Click", f.btnTop설정)
         Assert.IsTrue(f.PnlSetting.Visible)
@@ -114,7 +114,7 @@ Public Class ToolsTests
     End Sub
 
     <Test>
-    Public Sub Job18_NurseCode_WritesProblemOrActivityWithTime_AndSecondTabShowsHistory()
+    Public Sub NurseCode_WritesProblemOrActivityWithTime_AndSecondTabShowsHistory()
         Dim f = Station.Open(Sub()
                                  Rows()
                                  Station.Exec("INSERT INTO cs2002.nso (nso_chart, nso_code, nso_neyong) VALUES ('', '01', '통증 호소')")
@@ -142,7 +142,7 @@ Public Class ToolsTests
     End Sub
 
     <Test>
-    Public Sub Job19_EmrFormsMenu_FixedItemsAndTheUsersFormsValidToday_OpenForThePatient()
+    Public Sub EmrFormsMenu_FixedItemsAndTheUsersFormsValidToday_OpenForThePatient()
         Dim yesterday = Date.Today.AddDays(-1).ToString("yyyyMMdd")
         Dim f = Station.Open(Sub()
                                  Rows()
@@ -163,7 +163,7 @@ Public Class ToolsTests
     End Sub
 
     <Test>
-    Public Sub Job20_RadiologyResults_WithAgeInYearsAndMonths_OrTheirMessages()
+    Public Sub RadiologyResults_WithAgeInYearsAndMonths_OrTheirMessages()
         Dim born = Date.Today.AddYears(-5).AddMonths(-3).ToString("yyyyMMdd")
         Dim f = Station.Open(Sub() Rows(born))
         Click(f, "btnTop_방사결과_Click", f.btnTop_방사결과)
@@ -181,7 +181,7 @@ Public Class ToolsTests
     End Sub
 
     <Test>
-    Public Sub Job21_TheNineButtons_OpenTheirScreensForThePatient()
+    Public Sub TheNineButtons_OpenTheirScreensForThePatient()
         Dim f = Station.Open(Sub()
                                  Rows()
                                  Station.Doctor("02", "이의사")
@@ -210,7 +210,7 @@ Public Class ToolsTests
     End Sub
 
     <Test>
-    Public Sub Job22_VitalSignItemSetup_OpensForTheWardOfTheCodes()
+    Public Sub VitalSignItemSetup_OpensForTheWardOfTheCodes()
         Dim f = Station.Open()
         Click(f, "LabelX10_DoubleClick", f.LabelX10)
         Assert.AreEqual("22", Application.OpenForms("CspKicho").Tag)
@@ -221,7 +221,7 @@ Public Class ToolsTests
     End Sub
 
     <Test>
-    Public Sub Job23_NewAndCancelClearAndReload_ExitWritesTheLogoutTime()
+    Public Sub NewAndCancelClearAndReload_ExitWritesTheLogoutTime()
         Dim f = Station.Open(Sub() Rows())
         Pick(f)
         Assert.AreEqual("홍길동", f.txt_Suname.Text)
@@ -237,7 +237,7 @@ Public Class ToolsTests
     End Sub
 
     <Test>
-    Public Sub Job24_RecordHost_TheHandedVisitBecomesTheGanRecord()
+    Public Sub RecordHost_TheHandedVisitBecomesTheGanRecord()
         Dim f = Station.Open(Sub() Station.Exec("INSERT INTO cs2002.nso (nso_ymd, nso_chart, nso_code, nso_neyong, nso_indate) VALUES ('20200105', '00000009', 'P', '호흡 곤란', '20200105101500')"))
         Dim usr = Station.User() : usr.ID = "nurse02"
         CType(f, ComPublic.IPublicMainBy).Environment_Setting(True, usr, 1, "sign.png", "7", "D", "01", "2", "00000009", "박환자", "04", Station.Today, "01", "F", "30", "", "", "", "")
@@ -247,7 +247,7 @@ Public Class ToolsTests
     End Sub
 
     <Test>
-    Public Sub Job25_ButtonHint_ShowsTheButtonsText()
+    Public Sub ButtonHint_ShowsTheButtonsText()
         Dim f = Station.Open()
         Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
         Dim tip = DirectCast(f.ToolTipbtn.GetType().GetField("_tip", flags).GetValue(f.ToolTipbtn), ToolTip)
