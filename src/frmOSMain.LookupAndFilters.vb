@@ -505,16 +505,14 @@ Partial Public Class frmOSMain
     End Sub
 
     Private Sub 열위치설정ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 열위치설정ToolStripMenuItem.Click
-        Dim nIndexRows As Integer
-        Dim ColumsHeadStr As String
+        Dim nIndexCol As Integer
         Dim selectedTabIndex As Integer = dgTabControl.SelectedTabIndex
         Dim rcspread As FarPoint.Win.Spread.FpSpread = Me(selectedTabIndex)
-        ColumsHeadStr = rcspread.ActiveSheet.SheetName
 
         ' The editor gets the position just after the 나이 column, counted from 1.
-        nIndexRows = rcspread.ActiveSheet.Columns("나이").Index + 1
+        nIndexCol = rcspread.ActiveSheet.Columns("나이").Index + 1
 
-        cspControls.cls스프레드칼럼수정.FormLoad(rcspread, PGNAME, nIndexRows, 1)
+        cspControls.cls스프레드칼럼수정.FormLoad(rcspread, PGNAME, nIndexCol, 1)
 
         ' mustLoad forces the saved layout to be read again so the edits show at once.
         SettingLoad_SpreadColumnSetting(rcspread, True)
