@@ -55,9 +55,9 @@ Partial Public Class frmOSMain
     Private Sub HandleSpread1HeaderSortClick(s As Object, e As CellClickEventArgs)
         If e.ColumnHeader Then
             If e.Button = MouseButtons.Left And e.ColumnHeader AndAlso e.ActualRowLayoutIndex = 0 Then
-                Spd.SpreadSort(spr(1), e)
-                spr(1).Refresh()
-                SetFixedFormData(1)
+                Spd.SpreadSort(spr(2), e)
+                spr(2).Refresh()
+                SetFixedFormData(2)
                 cmbSearch.Visible = False
             End If
         End If

@@ -202,7 +202,7 @@ Public Class NoteVitalFilterTests
         Assert.AreEqual("1", Station.Scalar($"SELECT jr_chktime FROM jinryo01.jr{Station.Month} WHERE jr_chart = '00000009'"))
     End Sub
 
-    ' The value list of a column filters by typed text and keeps filtering after the timer's reload; Enter goes to the first visible row; the top header sorts.
+    ' The value list of a column filters by typed text and keeps filtering after the timer's reload; Enter goes to the first visible row; the top header sorts, the consult list's too.
     <Test>
     Public Sub HeaderFilter_ValueListTypingEnterAndSort()
         Dim f = OpenWithPatient(Sub() Station.Waiting("00000003", "이몽룡", time:="100000"), pickIt:=False)
@@ -227,6 +227,14 @@ Public Class NoteVitalFilterTests
         Assert.AreEqual("김춘향,성춘향,이몽룡,홍길동", Visible(sv, "수진자명"))
         HeaderClick(f, f.sprOutdg0, "HandleSpread0CellClick", 0, name)
         Assert.AreEqual("홍길동,이몽룡,성춘향,김춘향", Visible(sv, "수진자명"))
+
+        Station.Waiting("00000013", "장영실", time:="092000", check:="2", more:=", jd_consultation = '1'")
+        Station.Waiting("00000016", "이순신", time:="094000", check:="2", more:=", jd_consultation = '1'")
+        f.dgTabControl.SelectedTabIndex = 2
+        Dim svc = f.sprConsult.Sheets(0)
+        Assert.AreEqual("장영실,이순신", Visible(svc, "수진자명"))
+        HeaderClick(f, f.sprConsult, "HandleSpread1HeaderSortClick", 0, svc.Columns("수진자명").Index)
+        Assert.AreEqual("이순신,장영실", Visible(svc, "수진자명"))
     End Sub
 
     ' Header filter rules: the 보 header cycles ▣ / □ / blank, keeps a text filter of another column, and the top row does not cycle.
